@@ -1,0 +1,13 @@
+Public Class diaRPM
+
+    ''' <summary>
+    ''' Rebuilds the box from RPM, one screen value per line.
+    ''' </summary>
+    Public Sub Populate()
+        tbRPM.Text = String.Empty
+        For Each line In RPM
+            tbRPM.Text &= line.screen.ToString & vbNewLine
+        Next
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmMaster
+    Inherits System.Windows.Forms.Form
+
+End Class
