@@ -850,10 +850,10 @@ Module modLoadRVOC
             ' blocks repeats.
             If arrCutterH(jobCount).Name = "None" And lastCutterH <> "None" Then
                 bolLoadedCenterHubJaws = True
-                IncRPM(EInstructionScreen.SetCutterArmHAxisValue, CStr(0))
+                IncRPM(EInstructionScreen.MovingSpindleToHCutterLoadPosition, CStr(0))
                 IncRPM(EInstructionScreen.MillMoving)
                 'Set spindle to hollowing shank
-                IncRPM(EInstructionScreen.SetSpindleShankH, CStr(0))
+                IncRPM(EInstructionScreen.LoadHCutter, CStr(0))
                 IncRPM(EInstructionScreen.MillMoving)
                 lastCutterH = "None"
             End If
@@ -866,16 +866,16 @@ Module modLoadRVOC
                 ' then makes the same fixture be reattached further down.
                 If lastJob <> EFixtureJob.Unknown Then
                     'remove last fixture
-                    IncRPM(EInstructionScreen.DetachFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                    IncRPM(EInstructionScreen.RemoveFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
                     lastJob = EFixtureJob.Unknown
                     lastCutterArmSet = True
                 End If
 
                 'move cutter H arm to set value
-                IncRPM(EInstructionScreen.SetCutterArmHAxisValue, CStr(arrCutterH(jobCount).Type))
+                IncRPM(EInstructionScreen.MovingSpindleToHCutterLoadPosition, CStr(arrCutterH(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
                 'Set spindle to hollowing shank
-                IncRPM(EInstructionScreen.SetSpindleShankH, CStr(arrCutterH(jobCount).Type))
+                IncRPM(EInstructionScreen.LoadHCutter, CStr(arrCutterH(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
                 lastCutterH = arrCutterH(jobCount).Name
             End If
@@ -884,33 +884,33 @@ Module modLoadRVOC
                 bolLoadedCenterHubJaws = True
                 If lastJob <> EFixtureJob.Unknown Then
                     'remove last fixture
-                    IncRPM(EInstructionScreen.DetachFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                    IncRPM(EInstructionScreen.RemoveFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
                     lastJob = EFixtureJob.Unknown
                     lastCutterArmSet = True
                 End If
 
                 'move cutter V arm to set value
-                IncRPM(EInstructionScreen.SetCutterArmVAxisValue, CStr(arrCutterV(jobCount).Type))
+                IncRPM(EInstructionScreen.MovingSpindleToVCutterLoadPosition, CStr(arrCutterV(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
-                IncRPM(EInstructionScreen.SetSpindleShankV, CStr(arrCutterV(jobCount).Type))
+                IncRPM(EInstructionScreen.LoadVCutter, CStr(arrCutterV(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
                 lastCutterV = arrCutterV(jobCount).Name
             End If
 
             If arrCutterH(jobCount).Name <> "x" And arrCutterH(jobCount).Name <> "None" Then
                 'Set pin gauge to cutter
-                IncRPM(EInstructionScreen.SetCGaugeH, CStr(arrCutterH(jobCount).Type))
+                IncRPM(EInstructionScreen.PositionToolSensorForHSeekTool, CStr(arrCutterH(jobCount).Type))
                 'Set spindle gauge to cutter
-                IncRPM(EInstructionScreen.SetSpindleGaugeH, CStr(arrCutterH(jobCount).Type))
+                IncRPM(EInstructionScreen.SeekHTool, CStr(arrCutterH(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
                 IncRPM(EInstructionScreen.SeekHToolReport)
                 IncRPM(EInstructionScreen.RemoveToolSensor)
             End If
             If arrCutterV(jobCount).Name <> "x" And arrCutterV(jobCount).Name <> "None" Then
                 'Set pin gauge to cutter
-                IncRPM(EInstructionScreen.SetCGaugeV, CStr(arrCutterV(jobCount).Type))
+                IncRPM(EInstructionScreen.PositionToolSensorForVSeekTool, CStr(arrCutterV(jobCount).Type))
                 'Set spindle gauge to cutter
-                IncRPM(EInstructionScreen.SetSpindleGaugeV, CStr(arrCutterV(jobCount).Type))
+                IncRPM(EInstructionScreen.SeekVTool, CStr(arrCutterV(jobCount).Type))
                 IncRPM(EInstructionScreen.MillMoving)
                 IncRPM(EInstructionScreen.SeekVToolReport)
                 IncRPM(EInstructionScreen.RemoveToolSensor)
@@ -929,12 +929,12 @@ Module modLoadRVOC
                     ' Split models load both sides, and each side advances
                     ' intFixtureNowLoadedCount.
                     If jobs(jobCount).bolSplitModel Then 'load fixture on both sides
-                        IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(jobCount).enumJobType), CStr(1), CStr(intFixtureNowLoadedCount), CStr(jobCount))
+                        IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(jobCount).enumJobType), CStr(1), CStr(intFixtureNowLoadedCount), CStr(jobCount))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
-                        IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(jobCount).enumJobType), CStr(2), CStr(intFixtureNowLoadedCount), CStr(jobCount))
+                        IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(jobCount).enumJobType), CStr(2), CStr(intFixtureNowLoadedCount), CStr(jobCount))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                     Else 'load fixture on selected side
-                        IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
+                        IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
 
                         ' if this is a multi part file then search for another job in the opposite head
@@ -953,7 +953,7 @@ Module modLoadRVOC
                                 If jobs(jobCount).intFixturePosition <> jobs(j).intFixturePosition Then
                                     ' first check we should add this new part ^
                                     If arrFixtureMap(jobs(j).enumJobType) = EFixture.DualThreeSided Then
-                                        IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(j).enumJobType), CStr(jobs(j).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(j))
+                                        IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(j).enumJobType), CStr(jobs(j).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(j))
                                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                                         lastfixturenow(jobs(j).intFixturePosition) = jobs(j).enumJobType 'set last fixture to the one we just added
                                         bolFoundNewJob = True
@@ -980,28 +980,28 @@ Module modLoadRVOC
                         IncRPM(EInstructionScreen.HubToAZero)
                         IncRPM(EInstructionScreen.MillMoving)
                     Else
-                        IncRPM(EInstructionScreen.DetachFixture, CStr(jobs(jobCount - 1).enumJobType), CStr(jobs(jobCount - 1).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                        IncRPM(EInstructionScreen.RemoveFixture, CStr(jobs(jobCount - 1).enumJobType), CStr(jobs(jobCount - 1).intFixturePosition), CStr(intFixtureNowLoadedCount))
                         IncRPM(EInstructionScreen.AttachFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
                         IncRPM(EInstructionScreen.HubToAZero)
                         IncRPM(EInstructionScreen.MillMoving)
                     End If
                     If jobs(jobCount).bolSplitModel Then
-                        IncRPM(EInstructionScreen.AttachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(2))
+                        IncRPM(EInstructionScreen.LoadWaxInNextFixture, CStr(jobs(jobCount).enumJobType), CStr(2))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
-                        IncRPM(EInstructionScreen.AttachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(1))
+                        IncRPM(EInstructionScreen.LoadWaxInNextFixture, CStr(jobs(jobCount).enumJobType), CStr(1))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                     Else
-                        IncRPM(EInstructionScreen.AttachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition))
+                        IncRPM(EInstructionScreen.LoadWaxInNextFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition))
                         intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                     End If
                     lastfixturenow(jobs(jobCount).intFixturePosition) = jobs(jobCount).enumJobType
                 ElseIf arrFixtureMap(jobs(jobCount).enumJobType) = EFixture.ThreeJawChuck Then
                     IncRPM(EInstructionScreen.AttachFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
-                    IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
+                    IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
                     intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                     lastfixturenow(jobs(jobCount).intFixturePosition) = jobs(jobCount).enumJobType
                 Else
-                    IncRPM(EInstructionScreen.AttachFixtureBySide, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
+                    IncRPM(EInstructionScreen.LoadWaxInFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount), CStr(jobCount))
                     intFixtureNowLoadedCount = intFixtureNowLoadedCount + 1
                     lastfixturenow(jobs(jobCount).intFixturePosition) = jobs(jobCount).enumJobType
                     IncRPM(EInstructionScreen.AttachFixture, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount)) 'reload
@@ -1014,9 +1014,9 @@ Module modLoadRVOC
             ' three-jaw chuck job.
             If Not (bolLoadedCutterForHorizontalSpindle) Then
                 If arrFixtureMap(jobs(jobCount).enumJobType) = EFixture.ThreeJawChuck Then 'only for 3 jaw chuck
-                    IncRPM(EInstructionScreen.SetRotaryTableCPin, CStr(jobCount), CStr(jobs(jobCount).enumJobType))
+                    IncRPM(EInstructionScreen.WaxEdgeShowV, CStr(jobCount), CStr(jobs(jobCount).enumJobType))
                     IncRPM(EInstructionScreen.MillMoving)
-                    IncRPM(EInstructionScreen.SetRotaryTableCSpindle, CStr(jobCount), CStr(jobs(jobCount).enumJobType))
+                    IncRPM(EInstructionScreen.WaxEdgeSetV, CStr(jobCount), CStr(jobs(jobCount).enumJobType))
                     IncRPM(EInstructionScreen.MillMoving)
                     bolLoadedCutterForHorizontalSpindle = True 'set every time ;-) remove wax should correct it
                 End If
@@ -1030,16 +1030,16 @@ Module modLoadRVOC
 
             ''''''''''finally add the do job data vlaue, load fixture
             If bolLoadedCenterHubJaws Then 'this is used to refresh jaws for center and hub at the job beginning
-                IncRPM(EInstructionScreen.StartJobsSetPosition, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                IncRPM(EInstructionScreen.JobIsReadyToStartWarning, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
             Else
-                IncRPM(EInstructionScreen.StartJobsNoSetPosition, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                IncRPM(EInstructionScreen.JobIsReadyToStartNoWarning, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
             End If
 
             IncRPM(EInstructionScreen.PumpPriming)
 
             ''''''''extra task to do before we remove the pause 
-            IncRPM(EInstructionScreen.SetRevoJob, CStr(jobCount)) 'for sending data to revo
-            IncRPM(EInstructionScreen.JobDoJob, CStr(jobCount)) 'write job number
+            IncRPM(EInstructionScreen.LoadJob, CStr(jobCount)) 'for sending data to revo
+            IncRPM(EInstructionScreen.JobRunning, CStr(jobCount)) 'write job number
             ' The pause code adds steps after the job; MContinue adds none.
             Select Case jobs(jobCount).enumJobPause
                 Case EMillOppPause.MContinue
@@ -1061,10 +1061,10 @@ Module modLoadRVOC
                     'start by removing the fixtures from the spindle
                     If jobs(jobCount).bolSplitModel Then
                         ' Split models detach both sides.
-                        IncRPM(EInstructionScreen.DetachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(1), CStr(intFixtureNowLoadedCount))
-                        IncRPM(EInstructionScreen.DetachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(2), CStr(intFixtureNowLoadedCount))
+                        IncRPM(EInstructionScreen.RemoveWaxCutoutParts, CStr(jobs(jobCount).enumJobType), CStr(1), CStr(intFixtureNowLoadedCount))
+                        IncRPM(EInstructionScreen.RemoveWaxCutoutParts, CStr(jobs(jobCount).enumJobType), CStr(2), CStr(intFixtureNowLoadedCount))
                     Else
-                        IncRPM(EInstructionScreen.DetachFixtureBySideOther, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
+                        IncRPM(EInstructionScreen.RemoveWaxCutoutParts, CStr(jobs(jobCount).enumJobType), CStr(jobs(jobCount).intFixturePosition), CStr(intFixtureNowLoadedCount))
                     End If
             End Select
 
@@ -1104,9 +1104,9 @@ Module modLoadRVOC
         lastJob = UBound(jobs)
 
         IncRPM(EInstructionScreen.SetCutter, CStr(lastJob))
-        IncRPM(EInstructionScreen.StartJobsNoSetPosition, CStr(jobs(lastJob).enumJobType), CStr(jobs(lastJob).intFixturePosition), CStr(intFixtureNowLoadedCount))
-        IncRPM(EInstructionScreen.SetRevoJob, CStr(lastJob)) 'for sending data to revo
-        IncRPM(EInstructionScreen.JobDoJob, CStr(lastJob)) 'write job number
+        IncRPM(EInstructionScreen.JobIsReadyToStartNoWarning, CStr(jobs(lastJob).enumJobType), CStr(jobs(lastJob).intFixturePosition), CStr(intFixtureNowLoadedCount))
+        IncRPM(EInstructionScreen.LoadJob, CStr(lastJob)) 'for sending data to revo
+        IncRPM(EInstructionScreen.JobRunning, CStr(lastJob)) 'write job number
         IncRPM(EInstructionScreen.RVOCComplete)
 
         diaRPM.Populate()
@@ -1120,28 +1120,28 @@ Module modLoadRVOC
         IncRPM(EInstructionScreen.MovingSpindleToBothCuttersRemovePosition)
         IncRPM(EInstructionScreen.MillMoving)
         ' Integer arguments arrive as strings, such as "4".
-        IncRPM(EInstructionScreen.SetSpindleShankBoth, 4)
+        IncRPM(EInstructionScreen.RemoveBothCutter, 4)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetCGaugeV, 0)
+        IncRPM(EInstructionScreen.PositionToolSensorForVSeekTool, 0)
         IncRPM(EInstructionScreen.SeekVNoTool)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.RemoveToolSensor)
-        IncRPM(EInstructionScreen.SetCutterArmVAxisValue, 4)
+        IncRPM(EInstructionScreen.MovingSpindleToVCutterLoadPosition, 4)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetSpindleShankV, 4)
+        IncRPM(EInstructionScreen.LoadVCutter, 4)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetCGaugeV, 4)
-        IncRPM(EInstructionScreen.SetSpindleGaugeV, 4)
+        IncRPM(EInstructionScreen.PositionToolSensorForVSeekTool, 4)
+        IncRPM(EInstructionScreen.SeekVTool, 4)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetCGaugeH, 0)
+        IncRPM(EInstructionScreen.PositionToolSensorForHSeekTool, 0)
         IncRPM(EInstructionScreen.SeekHNoTool)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.SeekHVPin)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.RemoveToolSensor)
-        IncRPM(EInstructionScreen.SetCutterArmHAxisValue, 4)
+        IncRPM(EInstructionScreen.MovingSpindleToHCutterLoadPosition, 4)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetSpindleShankH, 4)
+        IncRPM(EInstructionScreen.LoadHCutter, 4)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.AttachThreeJawChuck)
         IncRPM(EInstructionScreen.LoadThreeJawChuckWithPin)
@@ -1175,7 +1175,7 @@ Module modLoadRVOC
 
         IncRPM(EInstructionScreen.MovingSpindleToBothCuttersRemovePosition)
         IncRPM(EInstructionScreen.MillMoving)
-        IncRPM(EInstructionScreen.SetSpindleShankBoth, 4)
+        IncRPM(EInstructionScreen.RemoveBothCutter, 4)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.AttachDualThreeSided)
         IncRPM(EInstructionScreen.MillMoving)
@@ -1224,8 +1224,8 @@ Module modLoadRVOC
         RPMCount = 0
         ReDim RPM(0)
 
-        IncRPM(EInstructionScreen.SetCGaugeV, 5)
-        IncRPM(EInstructionScreen.SetSpindleGaugeV, 5)
+        IncRPM(EInstructionScreen.PositionToolSensorForVSeekTool, 5)
+        IncRPM(EInstructionScreen.SeekVTool, 5)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.SeekVToolReport)
         IncRPM(EInstructionScreen.RemoveToolSensor)
@@ -1243,8 +1243,8 @@ Module modLoadRVOC
         RPMCount = 0
         ReDim RPM(0)
 
-        IncRPM(EInstructionScreen.SetCGaugeH, 5)
-        IncRPM(EInstructionScreen.SetSpindleGaugeH, 5)
+        IncRPM(EInstructionScreen.PositionToolSensorForHSeekTool, 5)
+        IncRPM(EInstructionScreen.SeekHTool, 5)
         IncRPM(EInstructionScreen.MillMoving)
         IncRPM(EInstructionScreen.SeekHToolReport)
         IncRPM(EInstructionScreen.RemoveToolSensor)

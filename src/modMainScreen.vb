@@ -87,6 +87,7 @@ Friend Module modMainScreen
         WaxEdgeSetV
         AttachDualThreeSided
         LevelDualThreeSided
+        SetCutter
     End Enum
     ''' <summary>
     ''' Confirm, Next and ActionComplete each add one to RPMNow. Back subtracts one but never goes
@@ -1138,6 +1139,10 @@ NoFile:
                 SetRightImage("AxisFixture4.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonSet, True)
+            Case EInstructionScreen.SetCutter
+                ' args(0) becomes the current job for the cutter and fixture pages after it.
+                intCurrentJob = CInt(RPM(RPMNow).args(0))
+                SetPage(If(myAction = EPageAction.ButtonBack, EPageAction.ButtonBack, EPageAction.ActionComplete))
             ' Every EInstructionScreen value needs a case here and in PerformAction. A missing one
             ' shows this message and leaves strt empty and the buttons unchanged.
             Case Else
@@ -1488,6 +1493,8 @@ NoFile:
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.LevelDualThreeSided
                 SetMainA()
+            Case EInstructionScreen.SetCutter
+                SetPage(EPageAction.ActionComplete)
             Case Else
                 MsgBox("Unknown page", MsgBoxStyle.Critical, "Error")
                 LogWrite("Unknown page", ELogMessageType.lmtError)
