@@ -594,15 +594,15 @@ Public Class diaFileBrowser
                 ' When a package holds both, prvw.jpg takes precedence over prvw.bmp.
                 If System.IO.File.Exists(strRVOCDir1 & "\prvw.jpg") Then
 
-                    myImage = Image.FromFile(strRVOCDir1 & "\prvw.jpg")
+                    myImage = Image.FromFile((strRVOCDir1 & "\prvw.jpg").Replace("\", IO.Path.DirectorySeparatorChar))
 
                 ElseIf System.IO.File.Exists(strRVOCDir1 & "\prvw.bmp") Then
 
-                    myImage = Image.FromFile(strRVOCDir1 & "\prvw.bmp")
+                    myImage = Image.FromFile((strRVOCDir1 & "\prvw.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 
                 Else
 
-                    myImage = Image.FromFile(strRVOCDir1 & "\Blank.bmp")
+                    myImage = Image.FromFile((strRVOCDir1 & "\Blank.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 
                 End If
 
@@ -727,15 +727,15 @@ Public Class diaFileBrowser
 
             If System.IO.File.Exists(strRVOCDir1 & "\prvw.jpg") Then
 
-                myImage = Image.FromFile(strRVOCDir1 & "\prvw.jpg")
+                myImage = Image.FromFile((strRVOCDir1 & "\prvw.jpg").Replace("\", IO.Path.DirectorySeparatorChar))
 
             ElseIf System.IO.File.Exists(strRVOCDir1 & "\prvw.bmp") Then
 
-                myImage = Image.FromFile(strRVOCDir1 & "\prvw.bmp")
+                myImage = Image.FromFile((strRVOCDir1 & "\prvw.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 
             Else
 
-                myImage = Image.FromFile(strRVOCDir1 & "\Blank.bmp")
+                myImage = Image.FromFile((strRVOCDir1 & "\Blank.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 
             End If
 

@@ -128,14 +128,14 @@ Friend Module modMainScreen
     Private Sub SetLeftImage(ByVal strf As String, Optional useDefaultPath As Boolean = True)
         On Error GoTo NoFile
         If useDefaultPath = True Then
-            frmMaster.picInstructionsHelperLeft.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\" & strf)    'Show the picture
+            frmMaster.picInstructionsHelperLeft.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\" & strf).Replace("\", IO.Path.DirectorySeparatorChar))    'Show the picture
         Else
             ' A Bitmap made from a file keeps that file locked until it is disposed. Full paths
             ' are therefore copied pixel by pixel into bmpLeft and the source bitmap is disposed,
             ' so the file is released. This costs one GetPixel and one SetPixel per pixel, for
             ' example 640 × 480 = 307,200 of each. The previous bmpLeft is disposed first.
             If IsNothing(bmpLeft) = False Then bmpLeft.Dispose()
-            Dim bmp1 As New Bitmap(strf)
+            Dim bmp1 As New Bitmap(strf.Replace("\", IO.Path.DirectorySeparatorChar))
             bmpLeft = New Bitmap(bmp1.Width, bmp1.Height)
             For x = 0 To bmp1.Width - 1
                 For y = 0 To bmp1.Height - 1
@@ -147,7 +147,7 @@ Friend Module modMainScreen
         End If
         Exit Sub
 NoFile:
-        frmMaster.picInstructionsHelperLeft.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\Blank.bmp")
+        frmMaster.picInstructionsHelperLeft.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\Blank.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
     ''' <summary>
     ''' Same rules as SetLeftImage, for the right box and bmpRight.
@@ -155,10 +155,10 @@ NoFile:
     Private Sub SetRightImage(ByVal strf As String, Optional useDefaultPath As Boolean = True)
         On Error GoTo NoFile
         If useDefaultPath = True Then
-            frmMaster.picInstructionsHelperRight.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\" & strf)    'Show the picture
+            frmMaster.picInstructionsHelperRight.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\" & strf).Replace("\", IO.Path.DirectorySeparatorChar))    'Show the picture
         Else
             If IsNothing(bmpRight) = False Then bmpRight.Dispose()
-            Dim bmp1 As New Bitmap(strf)
+            Dim bmp1 As New Bitmap(strf.Replace("\", IO.Path.DirectorySeparatorChar))
             bmpRight = New Bitmap(bmp1.Width, bmp1.Height)
             For x = 0 To bmp1.Width - 1
                 For y = 0 To bmp1.Height - 1
@@ -170,7 +170,7 @@ NoFile:
         End If
         Exit Sub
 NoFile:
-        frmMaster.picInstructionsHelperRight.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\Blank.bmp")
+        frmMaster.picInstructionsHelperRight.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\Blank.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
     ''' <summary>
     ''' Shows Fixture{i}Set.bmp or Fixture{i}NotSet.bmp; for example, i = 3 with sets False gives
@@ -180,14 +180,14 @@ NoFile:
         On Error GoTo NoFile
         If sets = True Then
             'Show the picture
-            frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\" & "Fixture" & i & "Set.bmp")
+            frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\" & "Fixture" & i & "Set.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         Else
             'Show the picture
-            frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\" & "Fixture" & i & "NotSet.bmp")
+            frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\" & "Fixture" & i & "NotSet.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         End If
         Exit Sub
 NoFile:
-        frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\" & "FixtureNoneNotSet.bmp")
+        frmMaster.picFixture.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\" & "FixtureNoneNotSet.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
     ''' <summary>
     ''' Shows Wax{s}Set.bmp or Wax{s}NotSet.bmp. Any error shows WaxNoneNotSet.bmp.
@@ -196,14 +196,14 @@ NoFile:
         On Error GoTo NoFile
         If sets = True Then
             'Show the picture
-            frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\Wax" & s & "Set.bmp")
+            frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\Wax" & s & "Set.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         Else
             'Show the picture
-            frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\Wax" & s & "NotSet.bmp")
+            frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\Wax" & s & "NotSet.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         End If
         Exit Sub
 NoFile:
-        frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile(My.Application.Info.DirectoryPath & "\Images\WaxNoneNotSet.bmp")
+        frmMaster.picWax.Image = Global.System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\Images\WaxNoneNotSet.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
     ''' <summary>
     ''' Moves the page counter by myAction, then shows page RPM(RPMNow). Pages run from 1 to
