@@ -78,7 +78,7 @@ Partial Public Class frmMaster
 
             ' The fixture read from the INI file picks the restart chain. HCutter uses the H steps
             ' and all other fixtures use the V steps.
-            Dim intFixture As Integer = CInt(Val(INIRead(My.Application.Info.DirectoryPath + "\DorrilixCal.ini", "LastJob", "Direction")))
+            Dim intFixture As Integer = CInt(Val(INIRead(My.Application.Info.DirectoryPath & "\RevoCal.ini", "LastJob", "Direction")))
             If arrFixtureSpindleMap(intFixture) = ESpindle.HCutter Then
                 FileRestartRefH0()
             Else
@@ -189,7 +189,7 @@ Partial Public Class frmMaster
     ''' </summary>
     Public Sub SeekHome(Optional ByVal doLoadSeekingHome As Boolean = False)
         LogWrite(ELogEvent.leSeekHome)
-        Dim intFixture As Integer = CInt(Val(INIRead(My.Application.Info.DirectoryPath + "\DorrilixCal.ini", "LastJob", "Direction")))
+        Dim intFixture As Integer = CInt(Val(INIRead(My.Application.Info.DirectoryPath & "\RevoCal.ini", "LastJob", "Direction")))
         If arrFixtureSpindleMap(intFixture) = ESpindle.HCutter Then
             intAxisiHomeOrder(0) = 0
             intAxisiHomeOrder(1) = 1

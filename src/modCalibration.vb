@@ -33,6 +33,14 @@ Module modCalibration
 	Public SeekDir As Double
 	Public HomeSpeed As Double
 	Public CalPos As Point4D
+
+	' ********** CONTROLLER SETUP (Revo-02.stp), put back by SeekToolReset
+	Public FixOffsets(31) As Point4D
+	Public intInputiFunction(7), intInputiAxis(7), intInputiDirection(7) As Integer
+	Public intAxisbHomeAxis(3), intAxisiAxisSign(3), intAxisiHomeOrder(3) As Integer
+	Public dblAxisdHomeSwitchDist(3) As Double
+	Public intJogLinear(3), intJogRotary(3) As Integer ' slow to fast; mm/min, deg/min
+	Public intHomeAttempts As Integer
 	
 	Enum ESeekTask
 		findSeekSpindleV
@@ -810,6 +818,34 @@ Module modCalibration
 		Call INIWrite(My.Application.Info.DirectoryPath & "\Revo-Tool-01.tlg", "tool0", "m_offGeom.2", CStr(frmMaster.Flash.ToolOffset(0, 2)))
 		
 		Call LogWrite("Saving fixture offsets complete", ELogMessageType.lmtInformation)
+		
+	End Sub
+	
+	Public Sub LoadRevoINIFile()
+		
+		Dim strFilenameConfig As String = My.Application.Info.DirectoryPath & "\Revo-02.stp"
+		Dim i As Integer
+		
+		For i = 0 To 7
+			intInputiFunction(i) = CInt(Val(INIRead(strFilenameConfig, "input" & CStr(i), "m_iFunction")))
+			intInputiAxis(i) = CInt(Val(INIRead(strFilenameConfig, "input" & CStr(i), "m_iAxis")))
+			intInputiDirection(i) = CInt(Val(INIRead(strFilenameConfig, "input" & CStr(i), "m_iDirection")))
+		Next
+		For i = 0 To 3
+			intAxisbHomeAxis(i) = CInt(Val(INIRead(strFilenameConfig, "axis" & CStr(i), "m_bHomeAxis")))
+			intAxisiAxisSign(i) = CInt(Val(INIRead(strFilenameConfig, "axis" & CStr(i), "m_iAxisSign")))
+			intAxisiHomeOrder(i) = CInt(Val(INIRead(strFilenameConfig, "axis" & CStr(i), "m_iHomeOrder")))
+			dblAxisdHomeSwitchDist(i) = Val(INIRead(strFilenameConfig, "axis" & CStr(i), "m_dHomeSwitchDist"))
+			intJogLinear(i) = CInt(Val(INIRead(strFilenameConfig, "jog", "m_iLinear." & CStr(i))))
+			intJogRotary(i) = CInt(Val(INIRead(strFilenameConfig, "jog", "m_iRotary." & CStr(i))))
+		Next
+		intHomeAttempts = CInt(Val(INIRead(strFilenameConfig, "home", "m_iHomeAttempts")))
+		For i = 0 To 17
+			FixOffsets(i).X = Val(INIRead(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.0"))
+			FixOffsets(i).Y = Val(INIRead(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.1"))
+			FixOffsets(i).Z = Val(INIRead(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.2"))
+			FixOffsets(i).A = Val(INIRead(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.3"))
+		Next
 		
 	End Sub
 	
