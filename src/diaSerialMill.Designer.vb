@@ -62,7 +62,6 @@ Partial Class diaSerialMill
         '
         Me.butOK.BackColor = System.Drawing.SystemColors.Control
         Me.butOK.Cursor = System.Windows.Forms.Cursors.Default
-        Me.butOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.butOK.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.butOK.ForeColor = System.Drawing.SystemColors.ControlText
         Me.butOK.Location = New System.Drawing.Point(88, 66)

@@ -107,10 +107,10 @@ Partial Class frmMaster
     Friend WithEvents picJogY As System.Windows.Forms.PictureBox
 
     ''' <summary>
-    ''' This array is Nothing until it is sized, so indexing it first throws NullReferenceException.
+    ''' One entry per jog direction, 0..7, set by SetJogEnable.
     ''' Being Public, any other code may replace or resize it under this form.
     ''' </summary>
-    Public arrJogE() As Boolean
+    Public arrJogE(7) As Boolean
 
     ''' <summary>
     ''' A Double cannot hold every decimal fraction exactly; 0.1 added ten times is not exactly 1.0,

@@ -9,6 +9,7 @@ Friend Module UI
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private uiThread As Thread
     Private answerTimer As Windows.Forms.Timer
+    Private answering As Boolean
     ''' <summary>Answers tried in order on each open form; one that returns True has handled it.</summary>
     Public ReadOnly Answers As New List(Of Func(Of Form, Boolean))
     ''' <summary>Title and text of every message box the program showed.</summary>
@@ -54,14 +55,25 @@ Friend Module UI
     End Sub
 
     Private Sub AnswerForms(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal Then Continue For
-            If Answers.Any(Function(a) a(f)) Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(f.Text & ": " & MessageText(f))
-                f.DialogResult = DialogResult.OK
-            End If
+        ' Under Mono a form left to the finalizer can crash the process while it detaches from
+        ' its owner, so no form the program opened is finalized.
+        For Each x As Form In Application.OpenForms
+            GC.SuppressFinalize(x)
         Next
+        ' Only the topmost modal form is answered: the ones under it wait for it to close.
+        ' An answer runs after the tick returns, since a timer does not tick again while its own
+        ' handler waits in a dialog the answer opened.
+        Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
+        If f Is Nothing OrElse answering Then Return
+        answering = True
+        f.BeginInvoke(New Action(Sub()
+                                     answering = False
+                                     If Not f.Visible OrElse Answers.Any(Function(a) a(f)) Then Return
+                                     If f.GetType().Name = "MessageBoxForm" Then
+                                         Messages.Add(f.Text & ": " & MessageText(f))
+                                         f.DialogResult = DialogResult.OK
+                                     End If
+                                 End Sub))
     End Sub
 
     Public Function MessageText(ByVal f As Form) As String
@@ -101,5 +113,42 @@ Friend Module UI
 
     Public Sub WaitForPage(ByVal text As String, Optional ByVal seconds As Double = 20)
         WaitFor(Function() PageText() IsNot Nothing AndAlso PageText().StartsWith(text) AndAlso TaskNow = ETasks.Finished, "page """ & text & """", seconds)
+    End Sub
+End Module
+
+''' <summary>Starts the program's main form once and brings it back to the idle page.</summary>
+Friend Module Mill
+    Public ReadOnly Property Form As frmMaster
+        Get
+            Return My.Forms.frmMaster
+        End Get
+    End Property
+
+    Public ReadOnly Property Flash As AxXFLASHLib.AxXFlash
+        Get
+            Return My.Forms.frmMaster.Flash
+        End Get
+    End Property
+
+    ''' <summary>Answers the start-up dialogs: serial 3001 when asked, OK on the warning.</summary>
+    Public Sub AnswerStartUp()
+        Answer(Of diaSerialMill)(Sub(d)
+                                     d.txtSerial.Text = "3001"
+                                     d.butOK.PerformClick()
+                                 End Sub)
+        Answer(Of diaStartUpWarning)(Sub(d) d.cmdOK.PerformClick())
+    End Sub
+
+    ''' <summary>The program started, online, homed, on "Load a RVOC file.".</summary>
+    Public Sub Ready()
+        If Not My.Forms.frmMaster.Visible Then
+            AnswerStartUp()
+            My.Forms.frmMaster.Show()
+        ElseIf Not bolOnline Then
+            AnswerStartUp()
+            My.Forms.frmMaster.GoOnline()
+        End If
+        WaitFor(Function() TaskNow = ETasks.Finished AndAlso bolHomed AndAlso strt IsNot Nothing AndAlso strt.StartsWith("Load a RVOC file."), "start-up", 30)
+        Answers.Clear()
     End Sub
 End Module
