@@ -152,3 +152,42 @@ Friend Module Mill
         Answers.Clear()
     End Sub
 End Module
+
+''' <summary>Writes .rvoc job packages (a zip of revo.ini and mdlgfile&lt;i&gt;.mgc) for tests.</summary>
+Friend Module Rvoc
+    ''' <summary>One job per entry of fixtures (revo.ini Fixture codes), each with the given cutter type.</summary>
+    Public Function Make(ByVal path As String, ByVal fixtures As Integer(), Optional ByVal cutterTypes As Integer() = Nothing, Optional ByVal version As String = "6.6", Optional ByVal gcode As String = "G90" & vbCrLf & "M03 M21" & vbCrLf & "G01 X1 Y-1 Z-1 F500" & vbCrLf & "G01 X2 Y-2 Z-2" & vbCrLf & "M05" & vbCrLf & "M30") As String
+        Dim ini As New Text.StringBuilder
+        ini.AppendLine("[RevoMillSettings]").AppendLine("RevoVersion=" & version).AppendLine("RVODate=2013-07-31")
+        ini.AppendLine("WaxName=46x42x10mm").AppendLine("WaxType=1").AppendLine("WaxDiameter=0").AppendLine("SplitModel=False")
+        ini.AppendLine("HubWidth=0").AppendLine("ToolPathWidth=20").AppendLine("ToolPathMaxX=10").AppendLine("ToolPathMinX=-10")
+        ini.AppendLine("[FixtureOffsets]").AppendLine("Count=1").AppendLine("[FixtureOffset1]").AppendLine("Fixture=1").AppendLine("Angle=0")
+        ini.AppendLine("[Jobs]").AppendLine("Count=" & fixtures.Length)
+        For i = 1 To fixtures.Length
+            Dim t = If(cutterTypes Is Nothing, 1, cutterTypes(i - 1))
+            ini.AppendLine("[Job" & i & "]").AppendLine("Fixture=" & fixtures(i - 1)).AppendLine("Cutter=Cutter " & i & " type " & t)
+            ini.AppendLine("CutterType=" & t).AppendLine("CutterAngle=0").AppendLine("CutterTip=0.5").AppendLine("Pause=0")
+        Next
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+        IO.File.Delete(path)
+        Using z = IO.Compression.ZipFile.Open(path, IO.Compression.ZipArchiveMode.Create)
+            Using w As New IO.StreamWriter(z.CreateEntry("revo.ini").Open())
+                w.Write(ini.ToString())
+            End Using
+            For i = 1 To fixtures.Length
+                Using w As New IO.StreamWriter(z.CreateEntry("mdlgfile" & i & ".mgc").Open())
+                    w.Write(gcode)
+                End Using
+            Next
+        End Using
+        Return path
+    End Function
+
+    ''' <summary>A fresh empty folder under the system's temp folder.</summary>
+    Public Function TempDir(ByVal name As String) As String
+        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "mm30-" & name)
+        If IO.Directory.Exists(d) Then IO.Directory.Delete(d, True)
+        IO.Directory.CreateDirectory(d)
+        Return d
+    End Function
+End Module
