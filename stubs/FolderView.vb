@@ -1,5 +1,5 @@
 ' Stand-in for the folder tree control of the file browser: a TreeView of the file system's folders,
-' loaded as nodes expand, raising AfterSelect with the selected folder's path.
+' (re)loaded each time a node expands, raising AfterSelect with the selected folder's path.
 Imports System.IO
 
 Namespace SkySoftware.FolderViewControl
@@ -24,7 +24,7 @@ Namespace SkySoftware.FolderViewControl
 
         Protected Overrides Sub OnBeforeExpand(ByVal e As TreeViewCancelEventArgs)
             Dim n As FolderViewNode = TryCast(e.Node, FolderViewNode)
-            If n IsNot Nothing AndAlso Not n.Loaded Then n.Load()
+            If n IsNot Nothing Then n.Load()
             MyBase.OnBeforeExpand(e)
         End Sub
 
@@ -40,7 +40,6 @@ Namespace SkySoftware.FolderViewControl
         Inherits TreeNode
 
         Public ReadOnly Property Path As String
-        Friend Loaded As Boolean
 
         Public Sub New(ByVal text As String, ByVal folder As String)
             MyBase.New(text)
@@ -65,7 +64,6 @@ Namespace SkySoftware.FolderViewControl
         End Function
 
         Friend Sub Load()
-            Loaded = True
             Nodes.Clear()
             For Each d As DirectoryInfo In Folders(Path)
                 Nodes.Add(New FolderViewNode(d.Name, d.FullName))
