@@ -5,7 +5,7 @@ Public Class diaRPM
     ''' </summary>
     Public Sub Populate()
         tbRPM.Text = String.Empty
-        For Each line In RPM
+        For Each line In RPM.Skip(1)
             tbRPM.Text &= line.screen.ToString & vbNewLine
         Next
     End Sub

@@ -363,7 +363,7 @@ Partial Public Class frmMaster
         Select Case TaskNow
             Case ETasks.PausedByM00, ETasks.Finished
                 If e.Shift = True Then
-                    Select Case e.KeyValue
+                    Select Case e.KeyCode
                         Case Keys.E
                             If bolEndless Then HideEndless() Else ShowEndless()
 

@@ -945,7 +945,7 @@ Module modCalibration
 	Public Sub ShowManualX()
 		TaskNow = ETasks.JoggingInc
 		' Falls back to a plain X move when there is no job or intCurrentJob is out of range.
-		If jobs.Length <= 0 Or intCurrentJob >= jobs.Length Then
+		If IsNothing(jobs) OrElse jobs.Length <= 0 OrElse intCurrentJob >= jobs.Length Then
 			frmMaster.Flash.JogMove(1, ManualX, 0, 0, 0, 0, 600, 360)
 		Else
 			Dim waxDia As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2.0
