@@ -75,7 +75,7 @@ Class diaHomingReport
         Me.Width = 382
     End Sub
     Private Sub butOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles butOK.Click
-        Me.Hide()
+        Me.Close()
     End Sub
     Private Function WarningTestX() As Boolean
         ' More than 100 steps, i.e. 0.4 mm, in either direction.

@@ -1,20 +1,20 @@
 Imports Microsoft.VisualBasic.Compatibility
 
 ''' <summary>
-''' Tag carries the operator's choice: True after OK, False after Go Offline. The form is hidden,
-''' not closed, so the caller can still read it.
+''' Tag carries the operator's choice: True after OK, False after Go Offline. A modal form is not
+''' disposed on Close, so the caller can still read it.
 ''' </summary>
 Public Class diaStartUpWarning
     Private Sub cmdOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOffline.Click
         Me.Tag = False
         tmrflash.Enabled = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Me.Tag = True
         tmrflash.Enabled = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub diaStartUpWarning_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
