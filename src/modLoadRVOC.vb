@@ -55,7 +55,7 @@ Module modLoadRVOC
         bolGCodeLoaded = False
         intCurrentJob = 1
 
-        SetupCutterList()
+        If Not SetupCutterList() Then Exit Sub 'unknown fixture type: the file is refused
         SetupProcessList()
         SetPage(EPageAction.SetFirst)
 
@@ -252,7 +252,7 @@ Module modLoadRVOC
         bolGCodeLoaded = False
         intCurrentJob = 1
 
-        SetupCutterList()
+        If Not SetupCutterList() Then Exit Sub 'unknown fixture type: the file is refused
         SetupProcessList()
         SetPage(EPageAction.SetFirst)
 
@@ -704,7 +704,7 @@ Module modLoadRVOC
         End Try
     End Function
 
-    Public Sub SetupCutterList()
+    Public Function SetupCutterList() As Boolean
         Dim i As Integer
 
         ' Both arrays are 1-based per job. Each job fills the spindle its fixture maps to and
@@ -715,8 +715,8 @@ Module modLoadRVOC
         For i = 1 To UBound(jobs)
             arrCutterH(i).Name = "x"
             arrCutterV(i).Name = "x"
-            ' A fixture type mapped to neither spindle stops here, and the lists below are not
-            ' rebuilt.
+            ' A fixture type mapped to neither spindle stops here and returns False, so the file
+            ' is not set up.
             If arrFixtureSpindleMap(jobs(i).enumJobType) = ESpindle.VCutter Then
                 arrCutterV(i) = jobs(i).cutter
             ElseIf arrFixtureSpindleMap(jobs(i).enumJobType) = ESpindle.HCutter Then
@@ -724,7 +724,7 @@ Module modLoadRVOC
             Else
                 MsgBox("Unknown fixture type", MsgBoxStyle.Critical, "Error")
                 LogWrite("Unknown fixture type", ELogMessageType.lmtError)
-                Exit Sub
+                Exit Function
             End If
         Next
 
@@ -807,7 +807,8 @@ Module modLoadRVOC
             diaList.ListCuttersV.Items.Add(arrCutterV(i).Name)
         Next
         diaList.Refresh()
-    End Sub
+        SetupCutterList = True
+    End Function
 
     ''' <summary>
     ''' Builds the operator step list RPM from jobs and the cutter arrays, so SetupCutterList must
@@ -1040,6 +1041,7 @@ Module modLoadRVOC
             ''''''''extra task to do before we remove the pause 
             IncRPM(EInstructionScreen.LoadJob, CStr(jobCount)) 'for sending data to revo
             IncRPM(EInstructionScreen.JobRunning, CStr(jobCount)) 'write job number
+            IncRPM(EInstructionScreen.SeekingHome) 'the automatic home at the job end
             ' The pause code adds steps after the job; MContinue adds none.
             Select Case jobs(jobCount).enumJobPause
                 Case EMillOppPause.MContinue
@@ -1107,6 +1109,7 @@ Module modLoadRVOC
         IncRPM(EInstructionScreen.JobIsReadyToStartNoWarning, CStr(jobs(lastJob).enumJobType), CStr(jobs(lastJob).intFixturePosition), CStr(intFixtureNowLoadedCount))
         IncRPM(EInstructionScreen.LoadJob, CStr(lastJob)) 'for sending data to revo
         IncRPM(EInstructionScreen.JobRunning, CStr(lastJob)) 'write job number
+        IncRPM(EInstructionScreen.SeekingHome)
         IncRPM(EInstructionScreen.RVOCComplete)
 
         diaRPM.Populate()
