@@ -21,7 +21,7 @@ Public Class diaInput
     Private Sub butOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles butOK.Click
         tmrUpdate.Enabled = False
         frmMaster.bolDisplayInputs = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Public Sub SetInputs()

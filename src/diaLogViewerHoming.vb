@@ -7,7 +7,7 @@ Public Class diaLogViewerHoming
         dgvRecords.DataSource = HomingLogRead()
         dgvRecords.DataMember = "Record"
 
-        dgvRecords.Sort(dgvRecords.Columns.GetFirstColumn(DataGridViewElementStates.None), System.ComponentModel.ListSortDirection.Descending)
+        dgvRecords.Sort(dgvRecords.Columns(0), System.ComponentModel.ListSortDirection.Descending)
         dgvRecords.AutoResizeColumns()
 
         ' Five rows give 6 × 20 = 120 < 300, so the height becomes 6 × 23 = 138.

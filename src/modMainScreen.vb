@@ -1632,6 +1632,8 @@ NoFile:
         'Show the buttons
         RPMBackup = RPM(RPMNow - 1)
         RPM(RPMNow - 1).screen = EInstructionScreen.StartSeekHomeAfterPause
+        ' On page 1 (doors opened during a jog or move from it) entry 0 has no list yet.
+        If RPM(RPMNow - 1).args Is Nothing Then RPM(RPMNow - 1).args = New ArrayList
         If Not IsNothing(jobs) AndAlso jobs.Length > 0 Then     'Check that something is loaded
             RPM(RPMNow - 1).args.Add(jobs(intCurrentJob).enumJobType)
             RPM(RPMNow - 1).args.Add(jobs(intCurrentJob).intFixturePosition)
