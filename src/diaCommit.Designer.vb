@@ -75,7 +75,6 @@ Partial Class diaCommit
         '
         Me.butCommit.BackColor = System.Drawing.SystemColors.Control
         Me.butCommit.Cursor = System.Windows.Forms.Cursors.Default
-        Me.butCommit.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.butCommit.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.butCommit.ForeColor = System.Drawing.SystemColors.ControlText
         Me.butCommit.Location = New System.Drawing.Point(51, 99)

@@ -8,12 +8,14 @@ Public Class diaStartUpWarning
     Private Sub cmdOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOffline.Click
         Me.Tag = False
         tmrflash.Enabled = False
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Me.Tag = True
         tmrflash.Enabled = False
+        Me.DialogResult = DialogResult.OK
         Me.Hide()
     End Sub
 

@@ -1040,6 +1040,7 @@ Module modLoadRVOC
             ''''''''extra task to do before we remove the pause 
             IncRPM(EInstructionScreen.LoadJob, CStr(jobCount)) 'for sending data to revo
             IncRPM(EInstructionScreen.JobRunning, CStr(jobCount)) 'write job number
+            IncRPM(EInstructionScreen.SeekingHome) 'the automatic home at the job end
             ' The pause code adds steps after the job; MContinue adds none.
             Select Case jobs(jobCount).enumJobPause
                 Case EMillOppPause.MContinue
