@@ -110,7 +110,7 @@ Namespace AxXFLASHLib
         Private ReadOnly motions As New List(Of Motion)
         Private busy As Boolean, outPending As Boolean, online As Boolean
         Private ReadOnly M(3) As Double, O(3) As Double
-        Private feedOverride As Double = 1
+        Friend feedOverride As Double = 1
 
         ' The loaded program: lines, line pointer (1-based) and, per line n, the state after it.
         Private path As String, prog() As String, ptr As Integer = 1

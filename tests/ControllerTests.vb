@@ -345,12 +345,11 @@ Public Class ControllerTests
                    Assert.Subset(seen, New HashSet(Of Integer)({5, 6}))
                    Assert.Equal({0, 0, 0}, {Mill.Flash.Outputs(3), Mill.Flash.Outputs(5), Mill.Flash.Outputs(6)})
                    ' FEEDRATE: 50 % to 150 % in steps of 5, sent as a fraction.
-                   Dim override = Function() CDbl(GetType(AxXFLASHLib.AxXFlash).GetField("feedOverride", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Mill.Flash))
                    For Each v In {(37, "85%", 0.85), (50, "100%", 1.0)}
                        f.scrollFeedrate.Value = v.Item1
                        Raise(f.scrollFeedrate.picBackground, "MouseUp")
                        Assert.Equal(v.Item2, f.ldlFeedRate.Text)
-                       Assert.Equal(v.Item3, override(), 6)
+                       Assert.Equal(v.Item3, Mill.Flash.feedOverride, 6)
                    Next
                End Sub)
     End Sub

@@ -201,6 +201,32 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub EndlessModeRepeatsTheLastJob()
+        Run(Sub()
+                   Dim loads As Integer
+                   Dim h As AxXFLASHLib.AxXFlash.ProgramLoadedEventHandler = Sub(s, e) loads += 1
+                   AddHandler Mill.Flash.ProgramLoaded, h
+                   Try
+                       Raise(Mill.Form, "OnKeyUp", New KeyEventArgs(Keys.E Or Keys.Shift))
+                       Assert.True(bolEndless)
+                       LoadRVOCFile(Rvoc.Make(Path.Combine(Rvoc.TempDir("endless"), "loop.rvoc"), {1}, gcode:=GCode(600)))
+                       PressUntil(Function() loads = 2 AndAlso TaskNow = ETasks.Milling, "the job milled a second time")
+                       ' Endless mode is left while paused; the repeat then runs to "Job is complete.".
+                       Raise(Mill.Form.PicAction, "OnClick", EventArgs.Empty)
+                       WaitForPage("Job Paused.  Click Start to resume.")
+                       Raise(Mill.Form, "OnKeyUp", New KeyEventArgs(Keys.E Or Keys.Shift))
+                       Assert.False(bolEndless)
+                       Go("Job Paused.  Click Start to resume.")
+                       Go("Job is complete.")
+                       WaitForPage("Load a RVOC file.")
+                   Finally
+                       RemoveHandler Mill.Flash.ProgramLoaded, h
+                   End Try
+                   Assert.Equal(2, loads)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PauseSetLineAndResumeFromThatLine()
         Run(Sub()
                    LoadRVOCFile(Rvoc.Make(Path.Combine(Rvoc.TempDir("pause"), "pause.rvoc"), {1}, gcode:=GCode(3000)))
