@@ -1,12 +1,6 @@
-Imports System.Reflection
 
 ''' <summary>The calibration dialogs, keys and show-location moves (jobs 15, 19-22, 27, 28, 31, 32).</summary>
 Public Class CalibrationDialogTests
-
-    ''' <summary>Raises a protected On... method: the picture labels act on mouse down/up, not Click.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
 
     ''' <summary>Presses a picture label, holds it, releases it, and waits for the mill to be idle.</summary>
     Private Shared Sub Press(ByVal c As Control, Optional ByVal hold As Double = 0)

@@ -60,13 +60,6 @@ Public Class CalibrationJobTests
                      End Sub)
     End Sub
 
-    ''' <summary>Raises a protected mouse event of a control (the calibration dialogs are used by mouse).</summary>
-    Private Shared Sub Mouse(ByVal c As Object, ByVal handler As String, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0)
-        Dim args As Object() = {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)}
-        If handler = "OnMouseEnter" Then args = {EventArgs.Empty}
-        c.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args(0).GetType()}, Nothing).Invoke(c, args)
-    End Sub
-
     <Fact>
     Public Sub WaxCalibrationBlockAppliesAndSavesOffsets()
         UI.Run(Sub()
@@ -108,14 +101,14 @@ Public Class CalibrationJobTests
                    Calibrated()
                    Dim aOffset As Double = Double.NaN, xOffset As Double = Double.NaN
                    Reply(Of diaHubCalA)(Sub(d)
-                                             Mouse(d.PictureBox1, "OnMouseDown", 14, 150)
+                                             Raise(d.PictureBox1, "OnMouseDown", Click(14, 150))
                                              aOffset = d.offset
                                              d.butSetACal.PerformClick()
                                          End Sub)
                    Reply(Of diaHubCalX)(Sub(d)
-                                             Mouse(d.lblTickA2, "OnMouseDown")
+                                             Raise(d.lblTickA2, "OnMouseDown")
                                              xOffset = d.offset
-                                             Mouse(d.lblOK, "OnMouseUp")
+                                             Raise(d.lblOK, "OnMouseUp")
                                          End Sub)
                    Mill.Form.CenterHubCalibrationToolStripMenuItem.PerformClick()
                    ' First pause: the cutter is jogged onto the pyramid, Set stores the hub X and A.
@@ -145,7 +138,7 @@ Public Class CalibrationJobTests
                    Calibrated()
                    File.Delete(Backup)
                    ' Offered with no backup (or Shift held).
-                   Mouse(Mill.Form.CalibrationToolStripMenuItem, "OnMouseEnter")
+                   Raise(Mill.Form.CalibrationToolStripMenuItem, "OnMouseEnter")
                    Assert.Contains(Mill.Form.FactoryInitialCalibrationToolStripMenuItem, Mill.Form.CalibrationToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)())
                    SpindleCalV = 0 : SpindleCalH = 0 : SpindleZtoX = 0
                    Mill.Form.FactoryInitialCalibrationToolStripMenuItem.PerformClick()

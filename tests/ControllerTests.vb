@@ -1,16 +1,7 @@
-Imports System.Reflection
 Imports System.Drawing
 
 ''' <summary>The flows that run through the motion controller, driven from frmMaster's own controls.</summary>
 Public Class ControllerTests
-
-    ' Raises a control's protected On<Event> (labels and pictures have no PerformClick).
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String)
-        Dim m = GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic)
-        Dim arg As EventArgs = If(name.StartsWith("Mouse"), New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0), EventArgs.Empty)
-        If name = "KeyDown" Then arg = New KeyEventArgs(Keys.Space)
-        m.Invoke(c, {arg})
-    End Sub
 
     ' The mill idle on "Load a RVOC file.", with the start-up messages cleared.
     Private Shared Sub Ready()
@@ -33,7 +24,7 @@ Public Class ControllerTests
         For i = 1 To 40
             WaitFor(Function() strt.StartsWith("Job 1 of 1 is running.") OrElse (TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle AndAlso strt <> ""), "the next page", 30)
             If TaskNow = ETasks.Milling Then Return
-            Raise(Mill.Form.PicAction, "Click")
+            Raise(Mill.Form.PicAction, "OnClick")
         Next
         Throw New Exception("the job did not start: " & strt)
     End Sub
@@ -45,7 +36,7 @@ Public Class ControllerTests
         AddHandler Mill.Flash.HomingComplete, h
         WaitFor(Function() homed AndAlso TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle, "the home after the job", 60)
         RemoveHandler Mill.Flash.HomingComplete, h
-        If strt.StartsWith("Job is complete.") Then Raise(Mill.Form.PicAction, "Click")
+        If strt.StartsWith("Job is complete.") Then Raise(Mill.Form.PicAction, "OnClick")
         WaitForPage("Load a RVOC file.")
         Assert.Equal({0.0, 0.0, 0.0}, {Mill.Flash.GetMX(), Mill.Flash.GetMY(), Mill.Flash.GetMZ()})
     End Sub
@@ -67,12 +58,12 @@ Public Class ControllerTests
                    ' A jog while offline: the controller answers 1901 and nothing moves.
                    Dim x = Mill.Flash.GetMX()
                    f.txtJogXPlus.Text = "5"
-                   Raise(f.lblGo, "MouseUp")
+                   Raise(f.lblGo, "OnMouseUp")
                    WaitFor(Function() Messages.Count > 0, "the offline message")
                    Assert.Contains("Mill Offline / E-Stop Pressed.", Messages(0))
                    WaitIdle()
                    Assert.Equal(x, Mill.Flash.GetMX())
-                   Raise(f.lblReset, "MouseUp")
+                   Raise(f.lblReset, "OnMouseUp")
                    ' Status > Go Online, declined on the warning: offline again.
                    Dim declined = False
                    Answer(Of diaStartUpWarning)(Sub(d)
@@ -89,7 +80,7 @@ Public Class ControllerTests
                    Dim h As AxXFLASHLib.AxXFlash.HomingCompleteEventHandler = Sub(s, e) homes += 1
                    AddHandler Mill.Flash.HomingComplete, h
                    AnswerStartUp()
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Load a RVOC file.", 30)
                    RemoveHandler Mill.Flash.HomingComplete, h
                    Assert.Equal("ONLINE", f.lblStatusConnection.Text)
@@ -106,9 +97,9 @@ Public Class ControllerTests
                    ' Move away with an incremental jog: X +5, Y -3 (typed into the minus box), Z -2.
                    Dim p0 = {Mill.Flash.GetMX(), Mill.Flash.GetMY(), Mill.Flash.GetMZ()}
                    f.txtJogXPlus.Text = "5" : f.txtJogYMinus.Text = "3" : f.txtJogZMinus.Text = "2"
-                   Raise(f.lblGo, "MouseUp")
+                   Raise(f.lblGo, "OnMouseUp")
                    WaitIdle()
-                   Raise(f.lblReset, "MouseUp")
+                   Raise(f.lblReset, "OnMouseUp")
                    Assert.Equal({p0(0) + 5, p0(1) - 3, p0(2) - 2}, {Mill.Flash.GetMX(), Mill.Flash.GetMY(), Mill.Flash.GetMZ()})
                    Dim lines = HomingLogLines()
                    Dim moves = 0, homes = 0, report = False
@@ -153,29 +144,29 @@ Public Class ControllerTests
                    Dim x0 = Mill.Flash.GetMX(), shown0 = Val(f.lblJogPositionX.Text)
                    ' Incremental: X+ 4 and X- 1 make a move of 3.
                    f.txtJogXPlus.Text = "4" : f.txtJogXMinus.Text = "1"
-                   Raise(f.lblGo, "MouseUp")
+                   Raise(f.lblGo, "OnMouseUp")
                    WaitIdle()
                    Assert.Equal(x0 + 3, Mill.Flash.GetMX(), 6)
                    ' A decimal comma is refused; Reset clears all steps.
                    f.txtJogXPlus.Text = "1,5"
-                   Raise(f.lblGo, "MouseUp")
+                   Raise(f.lblGo, "OnMouseUp")
                    Pump(0.3)
                    Assert.Contains(Messages, Function(m) m.StartsWith("Input Error: Decimal comma (,) is not supported."))
                    Assert.Equal(x0 + 3, Mill.Flash.GetMX(), 6)
-                   Raise(f.lblReset, "MouseUp")
+                   Raise(f.lblReset, "OnMouseUp")
                    Assert.True({f.txtJogXPlus, f.txtJogXMinus}.All(Function(t) t.Text = ""))
                    ' Continuous: X moves while the arrow is held, faster after speed +.
                    Dim hold = Function(l As Label) As Double
                                   Dim x = Mill.Flash.GetMX()
-                                  Raise(l, "MouseDown")
+                                  Raise(l, "OnMouseDown")
                                   Pump(0.4)
-                                  Raise(l, "MouseUp")
+                                  Raise(l, "OnMouseUp")
                                   WaitIdle()
                                   Return Mill.Flash.GetMX() - x
                               End Function
-                   For i = 1 To 4 : Raise(f.lblSpeedMinus, "MouseUp") : Next
+                   For i = 1 To 4 : Raise(f.lblSpeedMinus, "OnMouseUp") : Next
                    Dim slow = hold(f.lblXmin)
-                   For i = 1 To 4 : Raise(f.lblSpeedPlus, "MouseUp") : Next
+                   For i = 1 To 4 : Raise(f.lblSpeedPlus, "OnMouseUp") : Next
                    Dim fast = hold(f.lblXmin)
                    Assert.InRange(slow, 0.001, 1)
                    Assert.True(fast > 20 * slow, fast & " vs " & slow)
@@ -193,9 +184,9 @@ Public Class ControllerTests
                    WaitForPage("Position the tool sensor in the vertical measuring location")
                    ' A sensor already pressed: the seek is refused before anything moves.
                    Mill.Flash.SetInput(7, 1)
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Click Move to measure the vertical tool.")
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitFor(Function() Messages.Count > 0, "the sensor message")
                    Assert.Equal("Tool Sensor: Check Tool Sensor is connected and unpressed.", Messages(0))
                    WaitForPage("Position the tool sensor in the vertical measuring location")
@@ -203,26 +194,26 @@ Public Class ControllerTests
                    Mill.Flash.SetInput(7, 0)
                    For Each t In {"Position the tool sensor in the vertical", "Click Move to measure the vertical tool."}
                        WaitForPage(t)
-                       Raise(f.PicAction, "Click")
+                       Raise(f.PicAction, "OnClick")
                    Next
                    WaitForPage("The vertical cutter length set to", 30)
                    Assert.Equal(Mill.Flash.SensorZ - SpindleCalV, CutterV.Length, 3)
                    Assert.StartsWith("The vertical cutter length set to " & Math.Round(CutterV.Length, 3) & " mm.", strt)
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Remove the tool sensor from the mill.")
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Load a RVOC file.")
                    ' Seek H Tool runs the same pages on the horizontal spindle.
                    f.SeekHToolToolStripMenuItem.PerformClick()
                    For Each t In {"Position the tool sensor in the A Axis", "Click Move to measure the horizontal tool."}
                        WaitForPage(t)
-                       Raise(f.PicAction, "Click")
+                       Raise(f.PicAction, "OnClick")
                    Next
                    WaitForPage("The horizontal cutter length set to", 30)
                    Assert.Equal(SpindleCalH - Mill.Flash.SensorXH, CutterH.Length, 3)
                    For Each t In {"The horizontal cutter length", "Remove the tool sensor"}
                        WaitForPage(t)
-                       Raise(f.PicAction, "Click")
+                       Raise(f.PicAction, "OnClick")
                    Next
                    WaitForPage("Load a RVOC file.")
                End Sub)
@@ -241,7 +232,7 @@ Public Class ControllerTests
                    AddHandler Mill.Flash.MessageC, m
                    AddHandler Mill.Flash.SetGCodeLine, l
                    ' The E-Stop picture pauses, then a key does; Start resumes from the next line.
-                   For Each pause As Action In {Sub() Raise(f.PicAction, "Click"), Sub() Raise(f, "KeyDown")}
+                   For Each pause As Action In {Sub() Raise(f.PicAction, "OnClick"), Sub() Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Space))}
                        Dim from = lngLineNumber
                        WaitFor(Function() lngLineNumber > from + 100, "milling")
                        pause()
@@ -250,7 +241,7 @@ Public Class ControllerTests
                        Pump(0.2)
                        Assert.Equal(paused, lngLineNumber)
                        first = 0
-                       Raise(f.PicAction, "Click")
+                       Raise(f.PicAction, "OnClick")
                        WaitFor(Function() first > 0, "the job resumed")
                        Assert.Equal(paused + 1, first)
                        Assert.StartsWith("Job 1 of 1 is running.", strt)
@@ -270,16 +261,16 @@ Public Class ControllerTests
                    Dim f = Mill.Form
                    StartJob(1000)
                    WaitFor(Function() lngLineNumber > 50, "milling")
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Job Paused.  Click Start to resume.")
                    ' G-code mode, Set Line: a line past the end is refused, then line 701 is taken.
-                   Raise(f.lblModeGCode, "Click")
+                   Raise(f.lblModeGCode, "OnClick")
                    For Each n In {lngTotalLines + 1, 701}
                        Answer(Of diaGCodeLine)(Sub(d)
                                                    d.txtGCodeLine.Text = CStr(n)
                                                    d.butOK.PerformClick()
                                                End Sub)
-                       Raise(f.lblSetGCodeLine, "MouseDown")
+                       Raise(f.lblSetGCodeLine, "OnMouseDown")
                        Answers.Clear()
                    Next
                    WaitFor(Function() Messages.Contains("Action: Ready to restart."), "the restart moves", 30)
@@ -291,11 +282,11 @@ Public Class ControllerTests
                    Dim first = 0
                    Dim l As AxXFLASHLib.AxXFlash.SetGCodeLineEventHandler = Sub(s, e) If first = 0 Then first = e.lineNumber
                    AddHandler Mill.Flash.SetGCodeLine, l
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitFor(Function() first > 0, "the job restarted")
                    RemoveHandler Mill.Flash.SetGCodeLine, l
                    Assert.Equal(701, first)
-                   Raise(f.lblModeContinuousJogControls, "Click")
+                   Raise(f.lblModeContinuousJogControls, "OnClick")
                    FinishJob()
                End Sub)
     End Sub
@@ -314,7 +305,7 @@ Public Class ControllerTests
                        ' Each click turns the output over, in whatever state a job left it.
                        For Each k In {1, 2}
                            Dim shown = c.Item1.Image, onOff = Not c.Item4()
-                           Raise(c.Item1, "Click")
+                           Raise(c.Item1, "OnClick")
                            WaitFor(Function() c.Item1.Image IsNot shown, c.Item1.Name & " redrawn")
                            Assert.Equal(onOff, c.Item4())
                            Assert.Equal(If(onOff, {c.Item3, 1}, {o(c.Item2), 0}), {o(c.Item2), o(run)})
@@ -335,9 +326,9 @@ Public Class ControllerTests
                    ' PULSE clocks output 3 with pump channel 6 selected, DURATION with channel 5.
                    Dim p = If(intPulse > 50, intPulse - 20, intPulse + 20), d = If(intDuration > 50, intDuration - 20, intDuration + 20)
                    f.scrollPulse.Value = p
-                   Raise(f.scrollPulse.picBackground, "MouseUp")
+                   Raise(f.scrollPulse.picBackground, "OnMouseUp")
                    f.scrollDuration.Value = d
-                   Raise(f.scrollDuration.picBackground, "MouseUp")
+                   Raise(f.scrollDuration.picBackground, "OnMouseUp")
                    Pump(0.2)
                    RemoveHandler Mill.Flash.OutputLines, h
                    Assert.Equal({CStr(p), CStr(d)}, {INIRead(ini, "Pump", "Pulse"), INIRead(ini, "Pump", "Duration")})
@@ -347,7 +338,7 @@ Public Class ControllerTests
                    ' FEEDRATE: 50 % to 150 % in steps of 5, sent as a fraction.
                    For Each v In {(37, "85%", 0.85), (50, "100%", 1.0)}
                        f.scrollFeedrate.Value = v.Item1
-                       Raise(f.scrollFeedrate.picBackground, "MouseUp")
+                       Raise(f.scrollFeedrate.picBackground, "OnMouseUp")
                        Assert.Equal(v.Item2, f.ldlFeedRate.Text)
                        Assert.Equal(v.Item3, Mill.Flash.feedOverride, 6)
                    Next
@@ -378,7 +369,7 @@ Public Class ControllerTests
                    Dim f = Mill.Form
                    Dim tripped = "Limit Switch Tripped: Mill doors must remain closed while the mill is in motion.  Can not continue."
                    ' During Seek Home: spindle and coolant off, homing paused.
-                   If Not bolCoolV Then Raise(f.PicVCoolant, "Click")
+                   If Not bolCoolV Then Raise(f.PicVCoolant, "OnClick")
                    Answer(Of diaHomingReport)(Sub(d) d.butOK.PerformClick())
                    f.SeekHomeToolStripMenuItem.PerformClick()
                    Mill.Flash.SetInput(4, 1)
@@ -386,22 +377,22 @@ Public Class ControllerTests
                    Assert.Equal(tripped, Messages(0))
                    Assert.Equal({0, 0}, {Mill.Flash.Outputs(1), Mill.Flash.Outputs(2)})
                    ' Start with the doors still open is refused; with them closed it homes.
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitFor(Function() Messages.Count > 1, "the door check")
                    Assert.Equal("Mill Doors: Mill doors must be closed before proceeding.", Messages(1))
                    Assert.StartsWith("Seek Home Paused.", strt)
                    Mill.Flash.SetInput(4, 0)
-                   Raise(f.PicAction, "Click")
+                   Raise(f.PicAction, "OnClick")
                    WaitForPage("Load a RVOC file.", 30)
                    ' During a jog from that first page: the jog stops and the page stays.
                    Dim z0 = Mill.Flash.GetMZ()
                    f.txtJogZMinus.Text = "20"
-                   Raise(f.lblGo, "MouseUp")
+                   Raise(f.lblGo, "OnMouseUp")
                    WaitFor(Function() TaskNow = ETasks.JoggingInc, "the jog")
                    Mill.Flash.SetInput(4, 1)
                    WaitIdle()
                    Mill.Flash.SetInput(4, 0)
-                   Raise(f.lblReset, "MouseUp")
+                   Raise(f.lblReset, "OnMouseUp")
                    Assert.Equal(tripped, Messages(2))
                    Assert.True(Mill.Flash.GetMZ() > z0 - 20)
                    WaitForPage("Load a RVOC file.")

@@ -50,12 +50,6 @@ Public Class JobTests
         Return t
     End Function
 
-    ''' <summary>Raises a control's own event (OnClick, OnMouseDown ...) as a click on it would.</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, Optional ByVal e As EventArgs = Nothing)
-        If e Is Nothing Then e = New MouseEventArgs(MouseButtons.Left, 1, 40, 40, 0)
-        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Runs body on the idle mill; a failure leaves it back on the load page for the next test.</summary>
     Private Shared Sub Run(ByVal body As Action)
         UI.Run(Sub()

@@ -17,7 +17,7 @@ Public Class LibraryTests
 
     ''' <summary>Clicks preview tile i of the first row, as the mouse does.</summary>
     Private Shared Sub ClickTile(ByVal d As diaFileBrowser, ByVal i As Integer)
-        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.pbFileBrowserPreview, {New MouseEventArgs(MouseButtons.Left, 1, 80 + i * 130, 80, 0)})
+        Raise(d.pbFileBrowserPreview, "OnMouseClick", Click(80 + i * 130, 80))
     End Sub
 
     ''' <summary>Answers the file browser with act; a failure inside cancels it and is thrown afterwards.</summary>

@@ -66,7 +66,7 @@ Public Class PictureTests
                                                      Next
                                                      d.fvFileBrowserTree.SelectedNode = n
                                                      tile = DirectCast(d.pbFileBrowserPreview.Image, Bitmap).GetPixel(80, 80)
-                                                     SettingsTests.Mouse(d.pbFileBrowserPreview, "MouseClick", 80, 80)
+                                                     Raise(d.pbFileBrowserPreview, "OnMouseClick", Click(80, 80))
                                                      chosen = DirectCast(d.pbFileBrowserPreviewSelected.Image, Bitmap).GetPixel(50, 50)
                                                  Catch ex As Exception
                                                      failure = ex

@@ -5,11 +5,6 @@ Public Class SettingsTests
         End Get
     End Property
 
-    ''' <summary>Raises a mouse event on a control as the mouse would.</summary>
-    Friend Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
-        GetType(Control).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
-    End Sub
-
     <Fact>
     Public Sub IniReadDefaultsWriteInPlaceAndNumbers()
         UI.Run(Sub()
@@ -137,8 +132,8 @@ Public Class SettingsTests
                    ' Dragged to the right of the knob's centre (80) and to its left (20).
                    For Each k In {New With {.Knob = m.scrollPulse, .Key = "Pulse", .X = 109, .Value = 80},
                                   New With {.Knob = m.scrollDuration, .Key = "Duration", .X = 13, .Value = 20}}
-                       Mouse(k.Knob.picBackground, "MouseDown", k.X, 66)
-                       Mouse(k.Knob.picBackground, "MouseUp", k.X, 66)
+                       Raise(k.Knob.picBackground, "OnMouseDown", Click(k.X, 66))
+                       Raise(k.Knob.picBackground, "OnMouseUp", Click(k.X, 66))
                        Assert.Equal(k.Value, k.Knob.Value)
                        Assert.Equal(CStr(k.Value), INIRead(CalIni, "Pump", k.Key))
                    Next

@@ -89,6 +89,17 @@ Friend Module UI
                     End Function)
     End Sub
 
+    ''' <summary>Raises a control's protected On&lt;Event&gt; as the mouse, a key or a click on it would:
+    ''' mouse events default to the left button at (40, 40), others to plain EventArgs.</summary>
+    Public Sub Raise(ByVal c As Object, ByVal onEvent As String, Optional ByVal e As EventArgs = Nothing)
+        If e Is Nothing Then e = If(onEvent.StartsWith("OnMouse") AndAlso onEvent <> "OnMouseEnter", Click(40, 40), EventArgs.Empty)
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Public Function Click(ByVal x As Integer, ByVal y As Integer) As MouseEventArgs
+        Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+    End Function
+
     ''' <summary>Pumps messages until cond holds; fails after the timeout.</summary>
     Public Sub WaitFor(ByVal cond As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Double = 20)
         Dim until = Now.AddSeconds(seconds)
