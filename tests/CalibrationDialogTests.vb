@@ -1,4 +1,3 @@
-
 ''' <summary>The calibration dialogs, keys and show-location moves (jobs 15, 19-22, 27, 28, 31, 32).</summary>
 Public Class CalibrationDialogTests
 
