@@ -31,17 +31,6 @@ Public Class CalibrationJobTests
         SaveCalibrations()
     End Sub
 
-    ''' <summary>Clicks the action button of each page, as a user does, until done holds.</summary>
-    Private Shared Sub Follow(ByVal done As Func(Of Boolean))
-        For i = 1 To 120
-            WaitFor(Function() done() OrElse (TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle), "a page to act on", 30)
-            If done() Then Return
-            If PageText().StartsWith("Load a RVOC file.") Then Exit For
-            MainOK_Click()
-        Next
-        Throw New Exception("The pages ended elsewhere: " & PageText())
-    End Sub
-
     Private Shared Function OnPage(ByVal text As String) As Func(Of Boolean)
         Return Function() PageText() IsNot Nothing AndAlso PageText().StartsWith(text) AndAlso TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle
     End Function
@@ -79,7 +68,7 @@ Public Class CalibrationJobTests
                                                      End Sub)
                    Mill.Form.WaxCalibrationBlockToolStripMenuItem.PerformClick()
                    Assert.StartsWith("Remove all fixtures", PageText())
-                   Follow(Function() tries = 2 AndAlso OnPage("Load a RVOC file.")())
+                   PressUntil(Function() tries = 2 AndAlso OnPage("Load a RVOC file.")(), "the calibration pages")
                    ' An empty box is refused and the dialog stays open; the second try applies.
                    Assert.True(refusedOpen)
                    Assert.Contains("Wax Calibration Block: Please enter values in all 10 boxes.", Messages)
@@ -112,7 +101,7 @@ Public Class CalibrationJobTests
                                          End Sub)
                    Mill.Form.CenterHubCalibrationToolStripMenuItem.PerformClick()
                    ' First pause: the cutter is jogged onto the pyramid, Set stores the hub X and A.
-                   Follow(OnPage("Use only the X, Z, and A axis jog controls"))
+                   PressUntil(OnPage("Use only the X, Z, and A axis jog controls"), "the calibration pages")
                    Mill.Form.JogStart(7) : Pump(0.2) : Mill.Form.JogStop()
                    WaitFor(Function() Mill.Flash.IsIdle, "jog")
                    Dim x = Mill.Flash.GetMX + 5, a = Mill.Flash.GetMA
@@ -121,7 +110,7 @@ Public Class CalibrationJobTests
                    WaitFor(Function() MainCenter3.A = a, "hub A set")
                    Assert.Equal(x, MainCenter3.X, 6)
                    ' Then the A marks (diaHubCalA) and the X marks at the reading position (diaHubCalX).
-                   Follow(Function() Not Double.IsNaN(xOffset) AndAlso OnPage("Load a RVOC file.")())
+                   PressUntil(Function() Not Double.IsNaN(xOffset) AndAlso OnPage("Load a RVOC file.")(), "the calibration pages")
                    Assert.Equal(-0.6, aOffset, 6)
                    Assert.Equal(2.0, xOffset)
                    Assert.Equal(a - 0.6, MainCenter3.A, 6)
@@ -142,7 +131,7 @@ Public Class CalibrationJobTests
                    Assert.Contains(Mill.Form.FactoryInitialCalibrationToolStripMenuItem, Mill.Form.CalibrationToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)())
                    SpindleCalV = 0 : SpindleCalH = 0 : SpindleZtoX = 0
                    Mill.Form.FactoryInitialCalibrationToolStripMenuItem.PerformClick()
-                   Follow(OnPage("Calibration steps completed."))
+                   PressUntil(OnPage("Calibration steps completed."), "the calibration pages")
                    Assert.Equal(Mill.Flash.SensorZ, SpindleCalV, 6)
                    Assert.Equal(Mill.Flash.SensorXPin, SpindleZtoX, 6)
                    Assert.Equal(Mill.Flash.SensorXH, SpindleCalH, 6)
@@ -208,12 +197,12 @@ Public Class CalibrationJobTests
                    Mill.Ready()
                    Calibrated()
                    Mill.Form.AAxisCalibrationToolStripMenuItem.PerformClick()
-                   Follow(OnPage("Use a level to level"))
+                   PressUntil(OnPage("Use a level to level"), "the calibration pages")
                    Mill.Form.JogStart(7) : Pump(0.2) : Mill.Form.JogStop()
                    WaitFor(Function() Mill.Flash.IsIdle, "jog")
                    Dim a = Mill.Flash.GetMA
                    Assert.NotEqual(-2.7, a)
-                   Follow(OnPage("Calibration steps completed."))
+                   PressUntil(OnPage("Calibration steps completed."), "the calibration pages")
                    Assert.Equal(a, MainCenter1.A)
                    Assert.Equal(a, Saved(CalFile, "MainCenterA"), 6)
                    MainOK_Click()

@@ -21,12 +21,7 @@ Public Class ControllerTests
         Next
         g.Append("M05" & vbCrLf & "M30")
         LoadRVOCFile(Rvoc.Make(Path.Combine(Rvoc.TempDir("ctl"), "ctl.rvoc"), {1}, gcode:=g.ToString()))
-        For i = 1 To 40
-            WaitFor(Function() strt.StartsWith("Job 1 of 1 is running.") OrElse (TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle AndAlso strt <> ""), "the next page", 30)
-            If TaskNow = ETasks.Milling Then Return
-            Raise(Mill.Form.PicAction, "OnClick")
-        Next
-        Throw New Exception("the job did not start: " & strt)
+        PressUntil(Function() TaskNow = ETasks.Milling, "the job running")
     End Sub
 
     ' After a job's 708: the automatic home, then back to the idle page.

@@ -25,16 +25,6 @@ Public Class JobTests
         MainOK_Click()
     End Sub
 
-    ''' <summary>Presses the action picture on every page until cond holds.</summary>
-    Private Shared Sub PressUntil(ByVal cond As Func(Of Boolean), ByVal what As String)
-        For i = 1 To 80
-            WaitFor(Function() cond() OrElse (TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle), what, 30)
-            If cond() Then Return
-            MainOK_Click()
-        Next
-        Throw New TimeoutException(what)
-    End Sub
-
     Private Shared Function Running(ByVal text As String) As Func(Of Boolean)
         Return Function() TaskNow = ETasks.Milling AndAlso PageText() = text
     End Function

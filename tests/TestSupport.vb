@@ -110,6 +110,18 @@ Friend Module UI
         End While
     End Sub
 
+    ''' <summary>Presses the action picture on each page, as a user does, until done holds. It stops
+    ''' at "Load a RVOC file.", whose action opens the file browser.</summary>
+    Public Sub PressUntil(ByVal done As Func(Of Boolean), ByVal what As String)
+        For i = 1 To 120
+            WaitFor(Function() done() OrElse (TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle), what, 30)
+            If done() Then Return
+            If PageText().StartsWith("Load a RVOC file.") Then Exit For
+            MainOK_Click()
+        Next
+        Throw New TimeoutException("Not reached: " & what & " (page text: " & PageText() & ")")
+    End Sub
+
     Public Sub Pump(ByVal seconds As Double)
         Dim until = Now.AddSeconds(seconds)
         While Now < until
