@@ -178,9 +178,7 @@ Public Class JobTests
                    Assert.Equal(0.0, Mill.Flash.GetMZ())
                    Assert.Equal("PositionToolSensorForVSeekTool", RPM(RPMNow).screen.ToString())
                    ' The user gives up the file: Seek > Seek Home ends on the load page.
-                   Answer(Of diaHomingReport)(Sub(d) d.butOK.PerformClick())
-                   Mill.Form.SeekHomeToolStripMenuItem.PerformClick()
-                   WaitForPage("Load a RVOC file.", 30)
+                   Mill.SeekHomeToIdle()
                End Sub)
     End Sub
 

@@ -38,9 +38,7 @@ Public Class PictureTests
                        File.Delete(axis)
                    End Try
                    ' Back to the idle page as a user would: Seek > Seek Home.
-                   Answer(Of diaHomingReport)(Sub(d) d.butOK.PerformClick())
-                   Mill.Form.SeekHomeToolStripMenuItem.PerformClick()
-                   WaitForPage("Load a RVOC file.", 30)
+                   Mill.SeekHomeToIdle()
                End Sub)
     End Sub
 

@@ -174,6 +174,13 @@ Friend Module Mill
         WaitFor(Function() TaskNow = ETasks.Finished AndAlso bolHomed AndAlso strt IsNot Nothing AndAlso strt.StartsWith("Load a RVOC file."), "start-up", 30)
         Answers.Clear()
     End Sub
+
+    ''' <summary>Back to the idle page as a user would: Seek > Seek Home, OK on the homing report.</summary>
+    Public Sub SeekHomeToIdle()
+        Answer(Of diaHomingReport)(Sub(d) d.butOK.PerformClick())
+        My.Forms.frmMaster.SeekHomeToolStripMenuItem.PerformClick()
+        WaitForPage("Load a RVOC file.", 30)
+    End Sub
 End Module
 
 ''' <summary>Writes .rvoc job packages (a zip of revo.ini and mdlgfile&lt;i&gt;.mgc) for tests.</summary>
