@@ -173,6 +173,7 @@ Public Class diaFileBrowser
 
         ' The old grid and selection are cleared first, so no index into the previous folder's
         ' list stays in use.
+        If pbFileBrowserPreview.Image IsNot Nothing Then pbFileBrowserPreview.Image.Dispose()
         pbFileBrowserPreview.Image = Nothing
         pbFileBrowserPreview.Width = 0
         pbFileBrowserPreview.Height = 0
@@ -309,7 +310,7 @@ Public Class diaFileBrowser
 
             jobFixture = fixs(INIRead(strRVOCDir1 & "\revo.ini", "Job" & CStr(i), "Fixture"))
 
-            If jobFixture = 0 Then
+            If jobFixture < 1 Or jobFixture > 8 Then
 
                 caption = "Job " & CStr(i) & ":  Unknown"
 
@@ -430,7 +431,7 @@ Public Class diaFileBrowser
 
             jobFixture = fixs(INIRead(strRVOCDir2 & "\revo.ini", "Job" & CStr(i), "Fixture"))
 
-            If jobFixture = 0 Then
+            If jobFixture < 1 Or jobFixture > 8 Then
 
                 caption = "Job " & CStr(i) & ":  Unknown"
 
@@ -515,14 +516,14 @@ Public Class diaFileBrowser
 
             ' With the designer width of 738: (738 - 30) / 130 = 5.4, so 5 columns. Twelve files
             ' then need Ceiling(12 / 5) = 3 rows, 30 + 3 * 145 = 465 px high.
-            previewCols = Math.Floor((scFileBrowserFiles.Panel1.Width - previewMargin) / (previewWidth + previewMargin))
+            previewCols = Math.Max(1, Math.Floor((scFileBrowserFiles.Panel1.Width - previewMargin) / (previewWidth + previewMargin)))
             previewRows = Math.Ceiling(fileInfos.Count / previewCols)
 
             ' When the grid is taller than the panel, AutoScroll adds a vertical scrollbar. The
             ' columns are recounted with its 17 px taken out of the width.
             If previewMargin + (previewRows * (previewHeight + previewMargin)) > scFileBrowserFiles.Panel1.Height Then
 
-                previewCols = Math.Floor((scFileBrowserFiles.Panel1.Width - (previewMargin + scrollbarWidth)) / (previewWidth + previewMargin))
+                previewCols = Math.Max(1, Math.Floor((scFileBrowserFiles.Panel1.Width - (previewMargin + scrollbarWidth)) / (previewWidth + previewMargin)))
                 previewRows = Math.Ceiling(fileInfos.Count / previewCols)
 
             End If
@@ -618,6 +619,12 @@ Public Class diaFileBrowser
 
             Next
 
+            myGraphic.Dispose()
+            myBrush.Dispose()
+            myFont.Dispose()
+            myFormat.Dispose()
+
+            If pbFileBrowserPreview.Image IsNot Nothing Then pbFileBrowserPreview.Image.Dispose()
             pbFileBrowserPreview.Image = myBitmap
             pbFileBrowserPreview.Refresh()
 
@@ -753,7 +760,12 @@ Public Class diaFileBrowser
             myGraphic.DrawString(GetFileName(fileInfo.FullName, 15), myFont, myBrush, previewWidth / 2, 0 + previewImageHeight + 7, myFormat)
 
             myImage.Dispose()
+            myGraphic.Dispose()
+            myBrush.Dispose()
+            myFont.Dispose()
+            myFormat.Dispose()
 
+            If pbFileBrowserPreviewSelected.Image IsNot Nothing Then pbFileBrowserPreviewSelected.Image.Dispose()
             pbFileBrowserPreviewSelected.Image = myBitmap
             pbFileBrowserPreviewSelected.Refresh()
 

@@ -48,6 +48,7 @@ Partial Class diaGCodeLine
         '
         Me.butCancel.BackColor = System.Drawing.SystemColors.Control
         Me.butCancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.butCancel.CausesValidation = False
         Me.butCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.butCancel.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.butCancel.ForeColor = System.Drawing.SystemColors.ControlText

@@ -15,7 +15,7 @@ Public Class diaGCodeLine
 
     Private Sub butOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOK.Click
 
-        If CInt(txtGCodeLine.Text) > 0 And CInt(txtGCodeLine.Text) <= lngTotalLines Then
+        If IsNumeric(txtGCodeLine.Text) AndAlso (CDbl(txtGCodeLine.Text) > 0 And CDbl(txtGCodeLine.Text) <= lngTotalLines) Then
 
             TaskNow = ETasks.GCodeLineSetting
             frmMaster.Flash.Scan(CInt(txtGCodeLine.Text))

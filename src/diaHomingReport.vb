@@ -21,9 +21,8 @@ Class diaHomingReport
         txtStepsX.Text = Format(Math.Round(frmMaster.Flash.GetMX() / 0.004, 5), "0.00000")
         txtStepsY.Text = Format(Math.Round(frmMaster.Flash.GetMY() / 0.004, 5), "0.00000")
         txtStepsZ.Text = Format(Math.Round(frmMaster.Flash.GetMZ() / 0.004, 5), "0.00000")
-        ' Int rounds down, so -0.018° (-1.5 steps) shows as -2, while X, Y and Z are rounded to
-        ' five places.
-        txtStepsA.Text = Format(Int(AngleA / 0.012), "0.00000")
+        ' 0.012° per step; -0.018° shows as -1.50000 steps.
+        txtStepsA.Text = Format(Math.Round(AngleA / 0.012, 5), "0.00000")
 
         txtMMX.Text = Format(Math.Round(frmMaster.Flash.GetMX(), 5), "0.00000")
         txtMMY.Text = Format(Math.Round(frmMaster.Flash.GetMY(), 5), "0.00000")

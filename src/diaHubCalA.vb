@@ -133,6 +133,15 @@ End Sub
         g.DrawLine(PenA, 150, 150 - 45, 150 - 10, 150 - 35)
         g.DrawLine(PenA, 150, 150 - 45, 150 + 10, 150 - 35)
 
+        g.Dispose()
+        PenH.Dispose()
+        PenA.Dispose()
+        PenAtick.Dispose()
+        BrushF.Dispose()
+        BrushH.Dispose()
+        BrushDark1.Dispose()
+        BrushDark2.Dispose()
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = MyImage
         ' Mark 10 gives 0, mark 0 gives -1.0 and mark 20 gives 1.0, in steps of 0.1.
         offset = (zs - 10) * 0.1

@@ -83,6 +83,9 @@ Public Class diaHubCalX
             g.DrawLine(tickpen, CInt(11 - (a + offset) * 3), a * 26 + 135 + 13, CInt(11 - (a + offset) * 3), a * 26 + 135 - 13)
             g.DrawLine(tickpen, CInt(43 - (a + offset) * 3), a * 26 + 135 + 13, CInt(43 - (a + offset) * 3), a * 26 + 135 - 13)
         Next
+        g.Dispose()
+        tickpen.Dispose()
+        If picOffsetPreview.Image IsNot Nothing Then picOffsetPreview.Image.Dispose()
         picOffsetPreview.Image = OffsetGraph
     End Sub
 
@@ -260,6 +263,10 @@ Public Class diaHubCalX
         ' two ends of the track line; offset 0 gives 96.
         slideposition = Int(12 + (3 - offset) * 28)
         g.FillEllipse(orangePen2, 6, slideposition - 6, 12, 12)
+        g.Dispose()
+        orangePen.Dispose()
+        orangePen2.Dispose()
+        If Me.PictureBox1.Image IsNot Nothing Then Me.PictureBox1.Image.Dispose()
         Me.PictureBox1.Image = input
     End Sub
 End Class

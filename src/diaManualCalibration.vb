@@ -21,29 +21,29 @@ Public Class diaManualCalibration
         txtHSpindleYCal.Text = MainCenter2Cal.Y
         txtHSpindleZCal.Text = MainCenter2Cal.Z
 
-        txtVSpindleXMan.Text = MainCenter1.X
-        txtVSpindleYMan.Text = MainCenter1.Y
-        txtVSpindleZMan.Text = MainCenter1.Z
-        txtVSpindleAMan.Text = MainCenter1.A
+        txtVSpindleXMan.Text = MainCenter1.X.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleYMan.Text = MainCenter1.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleZMan.Text = MainCenter1.Z.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleAMan.Text = MainCenter1.A.ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtVSpindleXHubMan.Text = MainCenter3.X
-        txtVSpindleAHubMan.Text = MainCenter3.A
+        txtVSpindleXHubMan.Text = MainCenter3.X.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleAHubMan.Text = MainCenter3.A.ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtHSpindleYMan.Text = MainCenter2.Y
-        txtHSpindleZMan.Text = MainCenter2.Z
+        txtHSpindleYMan.Text = MainCenter2.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtHSpindleZMan.Text = MainCenter2.Z.ToString(Globalization.CultureInfo.InvariantCulture)
 
         ' Computed from the stored values, not parsed back from the boxes, so the first display
         ' carries no Val rounding of the shown text.
-        txtVSpindleXDif.Text = MainCenter1.X - MainCenter1Cal.X
-        txtVSpindleYDif.Text = MainCenter1.Y - MainCenter1Cal.Y
-        txtVSpindleZDif.Text = MainCenter1.Z - MainCenter1Cal.Z
-        txtVSpindleADif.Text = MainCenter1.A - MainCenter1Cal.A
+        txtVSpindleXDif.Text = (MainCenter1.X - MainCenter1Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleYDif.Text = (MainCenter1.Y - MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleZDif.Text = (MainCenter1.Z - MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleADif.Text = (MainCenter1.A - MainCenter1Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtVSpindleXHubDif.Text = MainCenter3.X - MainCenter3Cal.X
-        txtVSpindleAHubDif.Text = MainCenter3.A - MainCenter3Cal.A
+        txtVSpindleXHubDif.Text = (MainCenter3.X - MainCenter3Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleAHubDif.Text = (MainCenter3.A - MainCenter3Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtHSpindleYDif.Text = MainCenter2.Y - MainCenter2Cal.Y
-        txtHSpindleZDif.Text = MainCenter2.Z - MainCenter2Cal.Z
+        txtHSpindleYDif.Text = (MainCenter2.Y - MainCenter2Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
+        txtHSpindleZDif.Text = (MainCenter2.Z - MainCenter2Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
 
         LogWrite("Manual calibration opened", ELogMessageType.lmtInformation)
     End Sub
@@ -62,7 +62,7 @@ Public Class diaManualCalibration
     ''' the matching difference handler do not call each other.
     ''' </summary>
     Private Sub txtVSpindleXMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleXMan.KeyUp
-        txtVSpindleXDif.Text = Val(txtVSpindleXMan.Text) - MainCenter1Cal.X
+        txtVSpindleXDif.Text = (Val(txtVSpindleXMan.Text) - MainCenter1Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     ''' <summary>
@@ -74,7 +74,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleYMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleYMan.KeyUp
-        txtVSpindleYDif.Text = Val(txtVSpindleYMan.Text) - MainCenter1Cal.Y
+        txtVSpindleYDif.Text = (Val(txtVSpindleYMan.Text) - MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleYMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleYMan.Validating
@@ -82,7 +82,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleZMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleZMan.KeyUp
-        txtVSpindleZDif.Text = Val(txtVSpindleZMan.Text) - MainCenter1Cal.Z
+        txtVSpindleZDif.Text = (Val(txtVSpindleZMan.Text) - MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleZMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleZMan.Validating
@@ -90,7 +90,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleAMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleAMan.KeyUp
-        txtVSpindleADif.Text = Val(txtVSpindleAMan.Text) - MainCenter1Cal.A
+        txtVSpindleADif.Text = (Val(txtVSpindleAMan.Text) - MainCenter1Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleAMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleAMan.Validating
@@ -98,7 +98,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleXHubMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleXHubMan.KeyUp
-        txtVSpindleXHubDif.Text = Val(txtVSpindleXHubMan.Text) - MainCenter3Cal.X
+        txtVSpindleXHubDif.Text = (Val(txtVSpindleXHubMan.Text) - MainCenter3Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleXHubMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleXHubMan.Validating
@@ -106,7 +106,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleAHubMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleAHubMan.KeyUp
-        txtVSpindleAHubDif.Text = Val(txtVSpindleAHubMan.Text) - MainCenter3Cal.A
+        txtVSpindleAHubDif.Text = (Val(txtVSpindleAHubMan.Text) - MainCenter3Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleAHubMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleAHubMan.Validating
@@ -114,7 +114,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtHSpindleYMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHSpindleYMan.KeyUp
-        txtHSpindleYDif.Text = Val(txtHSpindleYMan.Text) - MainCenter2Cal.Y
+        txtHSpindleYDif.Text = (Val(txtHSpindleYMan.Text) - MainCenter2Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtHSpindleYMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHSpindleYMan.Validating
@@ -122,7 +122,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtHSpindleZMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHSpindleZMan.KeyUp
-        txtHSpindleZDif.Text = Val(txtHSpindleZMan.Text) - MainCenter2Cal.Z
+        txtHSpindleZDif.Text = (Val(txtHSpindleZMan.Text) - MainCenter2Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtHSpindleZMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHSpindleZMan.Validating
@@ -134,7 +134,7 @@ Public Class diaManualCalibration
     ''' "-0.2" shows 10.3.
     ''' </summary>
     Private Sub txtVSpindleXDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleXDif.KeyUp
-        txtVSpindleXMan.Text = Val(txtVSpindleXDif.Text) + MainCenter1Cal.X
+        txtVSpindleXMan.Text = (Val(txtVSpindleXDif.Text) + MainCenter1Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleXDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleXDif.Validating
@@ -142,7 +142,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleYDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleYDif.KeyUp
-        txtVSpindleYMan.Text = Val(txtVSpindleYDif.Text) + MainCenter1Cal.Y
+        txtVSpindleYMan.Text = (Val(txtVSpindleYDif.Text) + MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleYDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleYDif.Validating
@@ -150,7 +150,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleZDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleZDif.KeyUp
-        txtVSpindleZMan.Text = Val(txtVSpindleZDif.Text) + MainCenter1Cal.Z
+        txtVSpindleZMan.Text = (Val(txtVSpindleZDif.Text) + MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleZDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleZDif.Validating
@@ -158,7 +158,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleADif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleADif.KeyUp
-        txtVSpindleAMan.Text = Val(txtVSpindleADif.Text) + MainCenter1Cal.A
+        txtVSpindleAMan.Text = (Val(txtVSpindleADif.Text) + MainCenter1Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleADif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleADif.Validating
@@ -166,7 +166,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleXHubDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleXHubDif.KeyUp
-        txtVSpindleXHubMan.Text = Val(txtVSpindleXHubDif.Text) + MainCenter3Cal.X
+        txtVSpindleXHubMan.Text = (Val(txtVSpindleXHubDif.Text) + MainCenter3Cal.X).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleXHubDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleXHubDif.Validating
@@ -174,7 +174,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtVSpindleAHubDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleAHubDif.KeyUp
-        txtVSpindleAHubMan.Text = Val(txtVSpindleAHubDif.Text) + MainCenter3Cal.A
+        txtVSpindleAHubMan.Text = (Val(txtVSpindleAHubDif.Text) + MainCenter3Cal.A).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtVSpindleAHubDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleAHubDif.Validating
@@ -182,7 +182,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtHSpindleYDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHSpindleYDif.KeyUp
-        txtHSpindleYMan.Text = Val(txtHSpindleYDif.Text) + MainCenter2Cal.Y
+        txtHSpindleYMan.Text = (Val(txtHSpindleYDif.Text) + MainCenter2Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtHSpindleYDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHSpindleYDif.Validating
@@ -190,7 +190,7 @@ Public Class diaManualCalibration
     End Sub
 
     Private Sub txtHSpindleZDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHSpindleZDif.KeyUp
-        txtHSpindleZMan.Text = Val(txtHSpindleZDif.Text) + MainCenter2Cal.Z
+        txtHSpindleZMan.Text = (Val(txtHSpindleZDif.Text) + MainCenter2Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
 
     Private Sub txtHSpindleZDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtHSpindleZDif.Validating
@@ -239,16 +239,21 @@ Public Class diaManualCalibration
         changed = changed Or HasChanged(MainCenter2.Y, MainCenter2Cal.Y)
         changed = changed Or HasChanged(MainCenter2.Z, MainCenter2Cal.Z)
 
-        txtVSpindleXMan.Text = MainCenter1.X
-        txtVSpindleYMan.Text = MainCenter1.Y
-        txtVSpindleZMan.Text = MainCenter1.Z
-        txtVSpindleAMan.Text = MainCenter1.A
+        txtVSpindleXMan.Text = MainCenter1.X.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleYMan.Text = MainCenter1.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleZMan.Text = MainCenter1.Z.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleAMan.Text = MainCenter1.A.ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtVSpindleXHubMan.Text = MainCenter3.X
-        txtVSpindleAHubMan.Text = MainCenter3.A
+        txtVSpindleXHubMan.Text = MainCenter3.X.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtVSpindleAHubMan.Text = MainCenter3.A.ToString(Globalization.CultureInfo.InvariantCulture)
 
-        txtHSpindleYMan.Text = MainCenter2.Y
-        txtHSpindleZMan.Text = MainCenter2.Z
+        txtHSpindleYMan.Text = MainCenter2.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        txtHSpindleZMan.Text = MainCenter2.Z.ToString(Globalization.CultureInfo.InvariantCulture)
+
+        ' Every live offset now equals its calibrated value, so every difference is 0.
+        For Each box As TextBox In {txtVSpindleXDif, txtVSpindleYDif, txtVSpindleZDif, txtVSpindleADif, txtVSpindleXHubDif, txtVSpindleAHubDif, txtHSpindleYDif, txtHSpindleZDif}
+            box.Text = "0"
+        Next
 
         If changed Then
             LogWrite("Manual calibration reset", ELogMessageType.lmtInformation)

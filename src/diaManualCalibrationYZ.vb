@@ -4,10 +4,10 @@ Public Class diaManualCalibrationYZ
         'Display current values
         Me.txtVSpindleYCal.Text = MainCenter1Cal.Y
         Me.txtVSpindleZCal.Text = MainCenter1Cal.Z
-        Me.txtVSpindleYMan.Text = MainCenter1.Y
-        Me.txtVSpindleZMan.Text = MainCenter1.Z
-        Me.txtVSpindleYDif.Text = MainCenter1.Y - MainCenter1Cal.Y
-        Me.txtVSpindleZDif.Text = MainCenter1.Z - MainCenter1Cal.Z
+        Me.txtVSpindleYMan.Text = MainCenter1.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleZMan.Text = MainCenter1.Z.ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleYDif.Text = (MainCenter1.Y - MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleZDif.Text = (MainCenter1.Z - MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
 
         'Logging
         LogWrite("Manual calibration (Y & Z) opened", modLogging.ELogMessageType.lmtInformation)
@@ -20,14 +20,14 @@ Public Class diaManualCalibrationYZ
 #Region "Textbox Processing"
     Private Sub txtVSpindleYMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleYMan.KeyUp
         ' Difference is manual minus calibrated, e.g. 10.2 - 10.0 gives 0.2.
-        Me.txtVSpindleYDif.Text = Val(Me.txtVSpindleYMan.Text) - MainCenter1Cal.Y
+        Me.txtVSpindleYDif.Text = (Val(Me.txtVSpindleYMan.Text) - MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
     Private Sub txtVSpindleYMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleYMan.Validating
         ' Focus stays in the box while IsInputValid rejects its text.
         e.Cancel = Not IsInputValid(sender.Text)  'Validate input value
     End Sub
     Private Sub txtVSpindleZMan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleZMan.KeyUp
-        Me.txtVSpindleZDif.Text = Val(Me.txtVSpindleZMan.Text) - MainCenter1Cal.Z
+        Me.txtVSpindleZDif.Text = (Val(Me.txtVSpindleZMan.Text) - MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
     Private Sub txtVSpindleZMan_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleZMan.Validating
         e.Cancel = Not IsInputValid(sender.Text)  'Validate input value
@@ -35,13 +35,13 @@ Public Class diaManualCalibrationYZ
 
     Private Sub txtVSpindleYDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleYDif.KeyUp
         ' Manual is difference plus calibrated, the reverse of the manual box.
-        Me.txtVSpindleYMan.Text = Val(Me.txtVSpindleYDif.Text) + MainCenter1Cal.Y
+        Me.txtVSpindleYMan.Text = (Val(Me.txtVSpindleYDif.Text) + MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
     Private Sub txtVSpindleYDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleYDif.Validating
         e.Cancel = Not IsInputValid(sender.Text)  'Validate input value
     End Sub
     Private Sub txtVSpindleZDif_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVSpindleZDif.KeyUp
-        Me.txtVSpindleZMan.Text = Val(Me.txtVSpindleZDif.Text) + MainCenter1Cal.Z
+        Me.txtVSpindleZMan.Text = (Val(Me.txtVSpindleZDif.Text) + MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
     End Sub
     Private Sub txtVSpindleZDif_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVSpindleZDif.Validating
         e.Cancel = Not IsInputValid(sender.Text)  'Validate input value
@@ -57,8 +57,10 @@ Public Class diaManualCalibrationYZ
         Changed = Changed Or HasChanged(MainCenter1.Y, MainCenter1Cal.Y)
         Changed = Changed Or HasChanged(MainCenter1.Z, MainCenter1Cal.Z)
 
-        Me.txtVSpindleYMan.Text = MainCenter1.Y
-        Me.txtVSpindleZMan.Text = MainCenter1.Z
+        Me.txtVSpindleYMan.Text = MainCenter1.Y.ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleZMan.Text = MainCenter1.Z.ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleYDif.Text = (MainCenter1.Y - MainCenter1Cal.Y).ToString(Globalization.CultureInfo.InvariantCulture)
+        Me.txtVSpindleZDif.Text = (MainCenter1.Z - MainCenter1Cal.Z).ToString(Globalization.CultureInfo.InvariantCulture)
 
         If Changed Then
             'Logging

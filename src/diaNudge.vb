@@ -16,8 +16,8 @@ Public Class diaNudge
 
     Private Sub diaNudge_Load(ByVal sender As System.Object, _
                                ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Load runs only on the first show of an instance. Because OK and Cancel hide the form
-        ' rather than close it, a reused instance keeps its step size and total.
+        ' Load runs only on the first show of an instance. OK and Cancel hide the form rather than
+        ' close it, so a reused instance keeps its step size; they clear the total.
         intNudgeSpeedIndex = 2
         SetNudgeSpeed()
         nudgeAmountTotal = 0
@@ -192,6 +192,7 @@ Public Class diaNudge
         ' Program X is shifted by the same total, here +0.15, so the program coordinates follow
         ' the moved axis.
         frmMaster.Flash.SetProgramCoordinates(dProg.X + nudgeAmountTotal, dProg.Y, dProg.Z, dProg.A)
+        nudgeAmountTotal = 0
         Me.DialogResult = DialogResult.OK
         Me.Hide()
     End Sub
@@ -213,7 +214,8 @@ Public Class diaNudge
         ' Cancel leaves calibration and program coordinates unchanged. Axis moves already made are
         ' not reversed.
         LogWrite("Nudge canceled", ELogMessageType.lmtInformation)
-        Me.DialogResult = DialogResult.OK
+        nudgeAmountTotal = 0
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 

@@ -48,9 +48,8 @@ Partial Public Class frmMaster
             lblTimeFinish.Text = DateTime.Now.Add(TimeSpan.FromSeconds(timeRemain)).ToLongTimeString
             If timeRemainNow > 0 Then
 
-                ' Adding 0.5 rounds to the nearest percent, and the result is then clamped to 0 to
-                ' 100.
-                intPercentComplete = CInt((timeRemainNow / currentTimeTotal * 100) + 0.5)
+                ' CInt rounds to the nearest percent, and the result is then clamped to 0 to 100.
+                intPercentComplete = CInt(timeRemainNow / currentTimeTotal * 100)
                 intPercentComplete = System.Math.Max(intPercentComplete, 0)
                 intPercentComplete = System.Math.Min(intPercentComplete, 100)
                 lblPercentComplete.Text = intPercentComplete.ToString + "%"

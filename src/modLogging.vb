@@ -88,6 +88,8 @@ Module modLogging
         lvHubCalXOffset
         lvHubCalAOffset
     End Enum
+    ' Set while a failed write is being logged, so a second failure is not logged again.
+    Private bolLogWriteFailing As Boolean
     Public Sub LogWrite(ByVal strMessage As String, ByVal which As ELogMessageType)
         Dim strMessageType As String
         Select Case which
@@ -132,12 +134,20 @@ Module modLogging
 
             Catch exIO As Exception
                 MsgBox("Unable to write to log file!", MsgBoxStyle.Critical, "Error")
-                LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
+                If Not bolLogWriteFailing Then
+                    bolLogWriteFailing = True
+                    LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
+                    bolLogWriteFailing = False
+                End If
             End Try
             sw.Close()
         Catch exIO As IOException
             MsgBox("Unable to write to log file!", MsgBoxStyle.Critical, "Error")
-            LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
+            If Not bolLogWriteFailing Then
+                bolLogWriteFailing = True
+                LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
+                bolLogWriteFailing = False
+            End If
         End Try
 
         ' Error messages are written twice: once to the daily log and once to errorLog.csv in the
@@ -149,12 +159,20 @@ Module modLogging
                     sw2.WriteLine(FormatDateTime(Now, DateFormat.GeneralDate) & ";" & strMessageType & ":  " & strMessage)
                 Catch exIO As Exception
                     MsgBox("Unable to write to error log file!", MsgBoxStyle.Critical, "Error")
-                    LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
+                    If Not bolLogWriteFailing Then
+                        bolLogWriteFailing = True
+                        LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
+                        bolLogWriteFailing = False
+                    End If
                 End Try
                 sw2.Close()
             Catch exIO As IOException
                 MsgBox("Unable to write to error log file!", MsgBoxStyle.Critical, "Error")
-                LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
+                If Not bolLogWriteFailing Then
+                    bolLogWriteFailing = True
+                    LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
+                    bolLogWriteFailing = False
+                End If
             End Try
         End If
     End Sub
@@ -671,6 +689,7 @@ Module modLogging
                 fileZip.ZipFileAddFile(My.Application.Info.DirectoryPath & "\Log", filAttributes(i).Name)
             Next
             fileZip.ZipFileClose()
+            SaveLogs = True
         End If
 
         sfdSaveFile.Dispose()

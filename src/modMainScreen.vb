@@ -377,7 +377,7 @@ NoFile:
                         'Load fixture in both additional positions
                         SetLeftImage("Wax" & jobs(intCurrentJob).strWaxType & ".bmp")
                         SetRightImage("Fixture" & arrFixtureMap(RPM(RPMNow).args(0)) & "Wax" & jobs(intCurrentJob).strWaxType & "Multi.bmp")
-                    ElseIf CInt(RPM(RPMNow).args(2)) = 1 Then
+                    ElseIf CInt(RPM(RPMNow).args(1)) = 1 Then
                         'Load fixture in current position (black)
                         SetLeftImage("Wax" & jobs(intCurrentJob).strWaxType & ".bmp")
                         SetRightImage("Fixture" & arrFixtureMap(RPM(RPMNow).args(0)) & "Wax" & jobs(intCurrentJob).strWaxType & "Multi.bmp")

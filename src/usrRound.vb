@@ -115,7 +115,7 @@ Partial Public Class usrRound
         If mv < 0 Then mv = 0
         If mv > 100 Then mv = 100
         If mv <> Value Then
-            Value = mv
+            _Value = mv
             Redraw()
             RaiseEvent MScroll(Value)
         End If
@@ -156,12 +156,21 @@ Partial Public Class usrRound
         g.DrawString(CStr(Max), f, brt, 103, 123, sf)
         g.DrawString(CStr(Min), f, brt, 15, 123, sf)
 
+        p.Dispose()
         p = New Pen(Color.FromArgb(247, 132, 41), 2)
         g.DrawLine(p, 58, 66, x2, y2)
+        br.Dispose()
         br = New SolidBrush(Color.FromArgb(247, 132, 41))
         g.FillEllipse(br, 53, 61, 10, 10)
         g.FillEllipse(br, x2 - 3, y2 - 3, 6, 6)
 
+        g.Dispose()
+        p.Dispose()
+        br.Dispose()
+        brt.Dispose()
+        f.Dispose()
+        sf.Dispose()
+        If picBackground.Image IsNot Nothing Then picBackground.Image.Dispose()
         picBackground.Image = bm
 
     End Sub

@@ -64,18 +64,22 @@ Public Class CalibrationDialogTests
 
     ''' <summary>
     ''' Runs body on a calibrated mill (centres in range, live = calibrated), then puts back the values
-    ''' and RevoCal.ini as they were, since all tests share the program's state.
+    ''' and RevoCal.ini as they were, since all tests share the program's state. A culture name runs
+    ''' body in that culture.
     ''' </summary>
-    Private Shared Sub Calibrated(ByVal body As Action)
+    Private Shared Sub Calibrated(ByVal body As Action, Optional ByVal cultureName As String = Nothing)
         Dim f = Path.Combine(ExeDir, "RevoCal.ini"), ini = If(File.Exists(f), File.ReadAllBytes(f), Nothing)
         Dim c1 = MainCenter1, c1c = MainCenter1Cal, c2 = MainCenter2, c2c = MainCenter2Cal, c3 = MainCenter3, c3c = MainCenter3Cal
         Dim o1 = InitialCalOffset, o2 = InitialCalOffset2, hub = strSerialCenterHub, spacing = SpindleXSpacing
         MainCenter1 = New Point4D With {.X = 134, .Y = -59.6, .Z = -134.6, .A = -2.7} : MainCenter1Cal = MainCenter1
         MainCenter2 = New PointYZ With {.Y = -85.7, .Z = -156.3} : MainCenter2Cal = MainCenter2
         MainCenter3 = New PointXA With {.X = 147.1, .A = 0} : MainCenter3Cal = MainCenter3
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        If cultureName IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(cultureName)
         Try
             body()
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             MainCenter1 = c1 : MainCenter1Cal = c1c : MainCenter2 = c2 : MainCenter2Cal = c2c : MainCenter3 = c3 : MainCenter3Cal = c3c
             InitialCalOffset = o1 : InitialCalOffset2 = o2 : strSerialCenterHub = hub : SpindleXSpacing = spacing
             If ini Is Nothing Then File.Delete(f) Else File.WriteAllBytes(f, ini)
@@ -181,7 +185,7 @@ Public Class CalibrationDialogTests
                                       End Sub)
                                   Assert.Equal(-59.6, MainCenter1.Y, 6)
                                   Assert.Equal(-59.6, Saved("Settings", "MainCenterY"), 6)
-                              End Sub)
+                              End Sub, "de-DE")
                End Sub)
     End Sub
 
@@ -203,15 +207,17 @@ Public Class CalibrationDialogTests
                                   Assert.Equal(148.1, MainCenter3.X, 6)
                                   Assert.Equal(-156.5, Saved("Settings", "MainCenter2Z"), 6)
                                   Assert.Equal(-2, Saved("Settings", "MainCenterA"), 6)
+                                  Assert.Equal(-59.6, Saved("Settings", "MainCenterY"), 6)
                                   WaitForPage("Load a RVOC file.")
                                   Open(Of diaManualCalibration)(Sub() ShiftKey(Keys.M),
                                       Sub(d)
                                           d.butReset.PerformClick()
+                                          Assert.Equal(0, Val(d.txtVSpindleXHubDif.Text), 6)
                                           d.Close()
                                       End Sub)
                                   Assert.Equal(147.1, Saved("Settings", "MainCenter3X"), 6)
                                   Assert.Equal(-2.7, MainCenter1.A, 6)
-                              End Sub)
+                              End Sub, "de-DE")
                End Sub)
     End Sub
 

@@ -258,19 +258,23 @@ Public Class ControllerTests
                    WaitFor(Function() lngLineNumber > 50, "milling")
                    Raise(f.PicAction, "OnClick")
                    WaitForPage("Job Paused.  Click Start to resume.")
-                   ' G-code mode, Set Line: a line past the end is refused, then line 701 is taken.
+                   ' G-code mode, Set Line: Cancel leaves even a box the check refuses; text and a line
+                   ' past the end are refused, then line 701 is taken.
                    Raise(f.lblModeGCode, "OnClick")
-                   For Each n In {lngTotalLines + 1, 701}
+                   For Each n In {"1,5", "abc", CStr(lngTotalLines + 1), "701"}
                        Answer(Of diaGCodeLine)(Sub(d)
-                                                   d.txtGCodeLine.Text = CStr(n)
-                                                   d.butOK.PerformClick()
+                                                   d.txtGCodeLine.Focus()
+                                                   d.txtGCodeLine.Text = n
+                                                   If n = "1,5" Then d.butCancel.Focus()
+                                                   If d.butCancel.Focused Then d.butCancel.PerformClick() Else d.butOK.PerformClick()
                                                End Sub)
                        Raise(f.lblSetGCodeLine, "OnMouseDown")
                        Answers.Clear()
                    Next
                    WaitFor(Function() Messages.Contains("Action: Ready to restart."), "the restart moves", 30)
-                   Assert.Equal("Invalid: Line number is beyond the end of the G-Code!  Please specify another number.", Messages(0))
-                   Assert.Equal("Action: The Mill will now move to restart from this line.", Messages(1))
+                   Assert.Equal({"Invalid: Line number is beyond the end of the G-Code!  Please specify another number.",
+                                 "Invalid: Line number is beyond the end of the G-Code!  Please specify another number.",
+                                 "Action: The Mill will now move to restart from this line."}, Messages.Take(3))
                    ' Line 701 starts where line 700 ended (X2 Y-2), with Z raised to machine zero.
                    Assert.Equal({2.0, -2.0}, {dProg.X, dProg.Y})
                    Assert.Equal(0.0, Mill.Flash.GetMZ())

@@ -58,13 +58,19 @@ Public Class LibraryTests
                                            d.rbName.PerformClick() : d.rbName.PerformClick() : seen.Add(tile(0))
                                            seen.AddRange(d.cblRevoFile1.Items.Cast(Of String))
                                            d.cblRevoFile1.SetItemChecked(0, False)
+                                           ' A file panel narrower than one tile still lays the tiles out in one column.
+                                           For Each distance In {d.scFileBrowser.Width - 100, d.scFileBrowser.SplitterDistance}
+                                               d.scFileBrowser.SplitterDistance = distance
+                                               d.scFileBrowser.OnSplitterMoved(New SplitterEventArgs(0, 0, 0, 0))
+                                               seen.Add(CStr(d.pbFileBrowserPreview.Width))
+                                           Next
                                            d.butOpen.PerformClick()
                                        End Sub)
                    Mill.Form.OpenToolStripMenuItem.PerformClick()
                    If failed() IsNot Nothing Then Throw failed()
                    WaitForPage("Remove all fixtures from the mill.")
                    Assert.Equal({"Revo File:  a.rvoc", "Revo File:  b.rvoc", "none", "Revo File:  b.rvoc", "Revo File:  a.rvoc", "Revo File:  b.rvoc",
-                                 "Job 1:  Horizontal on Fixture 1 (Base Clamp)", "Job 2:  Vertical on Fixture 1 (Base Clamp)"}, seen)
+                                 "Job 1:  Horizontal on Fixture 1 (Base Clamp)", "Job 2:  Vertical on Fixture 1 (Base Clamp)", "160", "810"}, seen)
                    Assert.Equal(1, UBound(jobs))
                    Assert.Equal(EFixtureJob.BaseClampV, jobs(1).enumJobType)
                    LoadNextJob()
@@ -200,6 +206,18 @@ Public Class LibraryTests
                    Assert.Contains("log" & Now.ToString("yyyy-MM-dd") & ".csv", names)
                    Assert.True(Directory.GetFiles(Path.Combine(ExeDir, "Log")).All(Function(f) names.Contains(Path.GetFileName(f))))
                    Assert.Empty(Messages)
+                   ' A daily log that can't be opened is reported once, not again and again.
+                   Dim logDir = Path.Combine(ExeDir, "Log")
+                   Directory.Move(logDir, logDir & ".kept")
+                   File.WriteAllText(logDir, "")
+                   Try
+                       LogWrite("Log folder blocked", ELogMessageType.lmtError)
+                   Finally
+                       File.Delete(logDir)
+                       Directory.Move(logDir & ".kept", logDir)
+                   End Try
+                   Assert.Equal(2, Messages.Where(Function(m) m = "Error: Unable to write to log file!").Count())
+                   Assert.EndsWith("ERROR:  Unable to write to log file", File.ReadAllLines(Path.Combine(ExeDir, "errorLog.csv")).Reverse().ElementAt(1))
                End Sub)
     End Sub
 End Class
