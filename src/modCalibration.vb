@@ -280,10 +280,10 @@ Module modCalibration
 		
 		Call SaveCalibrationsMain(strFilename)
 		
-		Call INIWrite(strFilename, "CutterV", "ToolCal", ToolCalV.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CutterH", "ToolCal", ToolCalH.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CutterV", "ToolCal", ToolCalV)
+		Call INIWrite(strFilename, "CutterH", "ToolCal", ToolCalH)
 		
-		Call INIWrite(strFilename, "Settings", "ManualX", ManualX.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "ManualX", ManualX)
 		
 		Call LogWrite("Saving calibration values complete", ELogMessageType.lmtInformation)
 		Call CheckCalibrationValues(False)
@@ -308,43 +308,43 @@ Module modCalibration
 		Call INIWrite(strFilename, "Mill", "SerialCenterHub", strSerialCenterHub)
 		Call INIWrite(strFilename, "Mill", "Serial", strSerialMill)
 				
-		Call INIWrite(strFilename, "Settings", "InitialCalOffsetX", InitialCalOffset.X.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "InitialCalOffsetY", InitialCalOffset.Y.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "InitialCalOffsetX", InitialCalOffset.X)
+		Call INIWrite(strFilename, "Settings", "InitialCalOffsetY", InitialCalOffset.Y)
 		
-		Call INIWrite(strFilename, "Settings", "InitialCalOffset2Y", InitialCalOffset2.Y.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "InitialCalOffset2Z", InitialCalOffset2.Z.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "InitialCalOffset2Y", InitialCalOffset2.Y)
+		Call INIWrite(strFilename, "Settings", "InitialCalOffset2Z", InitialCalOffset2.Z)
 		
-		Call INIWrite(strFilename, "CutterV", "SpindleCal", SpindleCalV.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CutterV", "SpindleCal", SpindleCalV)
 		
-		Call INIWrite(strFilename, "CutterH", "SpindleCal", SpindleCalH.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CutterH", "SpindleCal", SpindleCalH)
 		
-		Call INIWrite(strFilename, "Settings", "MainCenterX", MainCenter1.X.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "MainCenterY", MainCenter1.Y.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "MainCenterZ", MainCenter1.Z.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "MainCenterA", MainCenter1.A.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "MainCenterX", MainCenter1.X)
+		Call INIWrite(strFilename, "Settings", "MainCenterY", MainCenter1.Y)
+		Call INIWrite(strFilename, "Settings", "MainCenterZ", MainCenter1.Z)
+		Call INIWrite(strFilename, "Settings", "MainCenterA", MainCenter1.A)
 		
-		Call INIWrite(strFilename, "Settings", "MainCenter2Y", MainCenter2.Y.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "MainCenter2Z", MainCenter2.Z.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "MainCenter2Y", MainCenter2.Y)
+		Call INIWrite(strFilename, "Settings", "MainCenter2Z", MainCenter2.Z)
 		
-		Call INIWrite(strFilename, "Settings", "MainCenter3X", MainCenter3.X.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "Settings", "MainCenter3A", MainCenter3.A.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "MainCenter3X", MainCenter3.X)
+		Call INIWrite(strFilename, "Settings", "MainCenter3A", MainCenter3.A)
 		
-		Call INIWrite(strFilename, "Settings", "SpindleXSpacing", SpindleXSpacing.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "SpindleXSpacing", SpindleXSpacing)
 		
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterX", MainCenter1Cal.X.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterY", MainCenter1Cal.Y.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterZ", MainCenter1Cal.Z.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterA", MainCenter1Cal.A.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterX", MainCenter1Cal.X)
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterY", MainCenter1Cal.Y)
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterZ", MainCenter1Cal.Z)
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenterA", MainCenter1Cal.A)
 
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter2Y", MainCenter2Cal.Y.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter2Z", MainCenter2Cal.Z.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter2Y", MainCenter2Cal.Y)
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter2Z", MainCenter2Cal.Z)
 		
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter3X", MainCenter3Cal.X.ToString(Globalization.CultureInfo.InvariantCulture))
-		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter3A", MainCenter3Cal.A.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter3X", MainCenter3Cal.X)
+		Call INIWrite(strFilename, "CalibratedSettings", "MainCenter3A", MainCenter3Cal.A)
 		
-		Call INIWrite(strFilename, "CalibratedSettings", "SpindleXSpacing", SpindleXSpacingCal.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "CalibratedSettings", "SpindleXSpacing", SpindleXSpacingCal)
 		
-		Call INIWrite(strFilename, "Settings", "SpindleZtoX", SpindleZtoX.ToString(Globalization.CultureInfo.InvariantCulture))
+		Call INIWrite(strFilename, "Settings", "SpindleZtoX", SpindleZtoX)
 		
 		Call LogWrite("Saving main calibration values complete...", ELogMessageType.lmtInformation)
 		

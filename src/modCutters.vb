@@ -78,10 +78,10 @@ Module modCutters
         Dim strFilename As String = My.Application.Info.DirectoryPath & "\RevoCal.ini"
         INIWrite(strFilename, strSection, "Name", c.Name)
         INIWrite(strFilename, strSection, "Type", CStr(CInt(c.Type)))
-        INIWrite(strFilename, strSection, "Angle", c.Angle.ToString(Globalization.CultureInfo.InvariantCulture))
-        INIWrite(strFilename, strSection, "Tip", c.Tip.ToString(Globalization.CultureInfo.InvariantCulture))
-        INIWrite(strFilename, strSection, "Length", c.Length.ToString(Globalization.CultureInfo.InvariantCulture))
-        INIWrite(strFilename, strSection, "LengthChange", c.LengthChange.ToString(Globalization.CultureInfo.InvariantCulture))
+        INIWrite(strFilename, strSection, "Angle", c.Angle)
+        INIWrite(strFilename, strSection, "Tip", c.Tip)
+        INIWrite(strFilename, strSection, "Length", c.Length)
+        INIWrite(strFilename, strSection, "LengthChange", c.LengthChange)
         INIWrite(strFilename, strSection, "JobName", c.JobName)
         INIWrite(strFilename, strSection, "RunTime", CStr(c.RunTime))
     End Sub

@@ -66,6 +66,11 @@ Module modINIRead
         End Try
     End Sub
 
+    ' Numbers are written with a "." decimal point in every culture, as fixs and Val read them.
+    Public Sub INIWrite(ByVal File As String, ByVal Section As String, ByVal Key As String, ByVal Value As Double)
+        INIWrite(File, Section, Key, Value.ToString(Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
     ' The number at the start of the text ("." decimals), 0 when there is none.
     Public Function fixs(ByVal s As String) As Double
         Try

@@ -90,6 +90,20 @@ Module modLogging
     End Enum
     ' Set while a failed write is being logged, so a second failure is not logged again.
     Private bolLogWriteFailing As Boolean
+
+    ''' <summary>
+    ''' Logs that a log file could not be written, unless this entry is itself failing.
+    ''' </summary>
+    Private Sub LogWriteFailed(ByVal strMessage As String)
+        If bolLogWriteFailing Then Exit Sub
+        bolLogWriteFailing = True
+        Try
+            LogWrite(strMessage, ELogMessageType.lmtError)
+        Finally
+            bolLogWriteFailing = False
+        End Try
+    End Sub
+
     Public Sub LogWrite(ByVal strMessage As String, ByVal which As ELogMessageType)
         Dim strMessageType As String
         Select Case which
@@ -134,20 +148,12 @@ Module modLogging
 
             Catch exIO As Exception
                 MsgBox("Unable to write to log file!", MsgBoxStyle.Critical, "Error")
-                If Not bolLogWriteFailing Then
-                    bolLogWriteFailing = True
-                    LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
-                    bolLogWriteFailing = False
-                End If
+                LogWriteFailed("Unable to write to log file")
             End Try
             sw.Close()
         Catch exIO As IOException
             MsgBox("Unable to write to log file!", MsgBoxStyle.Critical, "Error")
-            If Not bolLogWriteFailing Then
-                bolLogWriteFailing = True
-                LogWrite("Unable to write to log file", modLogging.ELogMessageType.lmtError)
-                bolLogWriteFailing = False
-            End If
+            LogWriteFailed("Unable to write to log file")
         End Try
 
         ' Error messages are written twice: once to the daily log and once to errorLog.csv in the
@@ -159,20 +165,12 @@ Module modLogging
                     sw2.WriteLine(FormatDateTime(Now, DateFormat.GeneralDate) & ";" & strMessageType & ":  " & strMessage)
                 Catch exIO As Exception
                     MsgBox("Unable to write to error log file!", MsgBoxStyle.Critical, "Error")
-                    If Not bolLogWriteFailing Then
-                        bolLogWriteFailing = True
-                        LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
-                        bolLogWriteFailing = False
-                    End If
+                    LogWriteFailed("Unable to write to error log file")
                 End Try
                 sw2.Close()
             Catch exIO As IOException
                 MsgBox("Unable to write to error log file!", MsgBoxStyle.Critical, "Error")
-                If Not bolLogWriteFailing Then
-                    bolLogWriteFailing = True
-                    LogWrite("Unable to write to error log file", modLogging.ELogMessageType.lmtError)
-                    bolLogWriteFailing = False
-                End If
+                LogWriteFailed("Unable to write to error log file")
             End Try
         End If
     End Sub
