@@ -1,6 +1,64 @@
 Partial Class frmMaster
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents picJogA As System.Windows.Forms.PictureBox
+    Friend WithEvents picJogZ As System.Windows.Forms.PictureBox
+    Friend WithEvents txtInstructionsText As System.Windows.Forms.Label
+    Friend WithEvents pnlWax As System.Windows.Forms.Panel
+    Friend WithEvents pnlFixture As System.Windows.Forms.Panel
+    Friend WithEvents picFixture As System.Windows.Forms.PictureBox
+    Friend WithEvents ldlFeedRate As System.Windows.Forms.Label
+    Friend WithEvents picWax As System.Windows.Forms.PictureBox
+    Friend WithEvents scrollDuration As Matrix_Mill_3._0.usrRound
+    Friend WithEvents scrollFeedrate As Matrix_Mill_3._0.usrRound
+    Friend WithEvents pnlPosition As System.Windows.Forms.Panel
+    Friend WithEvents tmrTime As System.Windows.Forms.Timer
+    Friend WithEvents lblParts As System.Windows.Forms.Label
+    Friend WithEvents lblSpeedPlus As System.Windows.Forms.Label
+    Friend WithEvents lblSpeedText As System.Windows.Forms.Label
+    Friend WithEvents lblSpeedMinus As System.Windows.Forms.Label
+    Friend WithEvents lblGo As System.Windows.Forms.Label
+    Friend WithEvents lblReset As System.Windows.Forms.Label
+    Friend WithEvents pnlJogControlsContinuous As System.Windows.Forms.Panel
+    Friend WithEvents lblYpos As System.Windows.Forms.Label
+    Friend WithEvents lblAmin As System.Windows.Forms.Label
+    Friend WithEvents lblZmin As System.Windows.Forms.Label
+    Friend WithEvents lblYmin As System.Windows.Forms.Label
+    Friend WithEvents lblXpos As System.Windows.Forms.Label
+    Friend WithEvents lblXmin As System.Windows.Forms.Label
+    Friend WithEvents lblAPos As System.Windows.Forms.Label
+    Friend WithEvents lblZpos As System.Windows.Forms.Label
+    Friend WithEvents pnlJogControlsIncremental As System.Windows.Forms.Panel
+    Public WithEvents lblJogAPlusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogZMinusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogYPlusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogXMinusUnits As System.Windows.Forms.Label
+    Friend WithEvents txtJogAPlus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogZMinus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogYPlus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogXMinus As System.Windows.Forms.TextBox
+    Public WithEvents lblJogAMinusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogZPlusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogYMinusUnits As System.Windows.Forms.Label
+    Public WithEvents lblJogXPlusUnits As System.Windows.Forms.Label
+    Friend WithEvents txtJogAMinus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogZPlus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogYMinus As System.Windows.Forms.TextBox
+    Friend WithEvents txtJogXPlus As System.Windows.Forms.TextBox
+    Friend WithEvents lblHCutterChangedByT As System.Windows.Forms.Label
+    Friend WithEvents lblVCutterChangedByT As System.Windows.Forms.Label
+    Friend WithEvents pnlMode As System.Windows.Forms.Panel
+    Friend WithEvents pnlFeedrate As System.Windows.Forms.Panel
+    Friend WithEvents lblModeContinuousJogControls As System.Windows.Forms.Label
+    Friend WithEvents lblModeGCode As System.Windows.Forms.Label
+    Friend WithEvents lblModeIncrementalJogControls As System.Windows.Forms.Label
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoOnlineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoOfflineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeekHomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SeekHToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SeekVToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CalibrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

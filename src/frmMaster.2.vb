@@ -1,4 +1,0 @@
-Partial Public Class frmMaster
-    Inherits System.Windows.Forms.Form
-
-End Class
