@@ -21,31 +21,31 @@ Module modPumps
         intPulseSteps = Math.Abs(intPulseErr)
 
         ' Deselect both channels and drop the clock before changing direction.
-        frmMaster.Flash.SetOutput(5, 0)
-        frmMaster.Flash.SetOutput(6, 0)
-        frmMaster.Flash.SetOutput(3, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantDuration, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantPulse, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 0)
 
         ' Pulse counts up with output 4 low; SetDuration uses the opposite level.
         If intPulseSign > 0 Then
-            frmMaster.Flash.SetOutput(4, 0)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantDir, 0)
         Else
-            frmMaster.Flash.SetOutput(4, 1)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantDir, 1)
         End If
 
 
-        frmMaster.Flash.SetOutput(6, 1)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantPulse, 1)
 
 
 
         For intPulseCount As Int32 = 1 To intPulseSteps
-            frmMaster.Flash.SetOutput(3, 1)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 1)
             Wait(0.01)
-            frmMaster.Flash.SetOutput(3, 0)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 0)
             Wait(0.01)
         Next
 
 
-        frmMaster.Flash.SetOutput(6, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantPulse, 0)
 
         ' Nothing reads the board back, so this tracked value can drift from the hardware.
         intPulse = intNewPulse
@@ -66,27 +66,27 @@ Module modPumps
         intDurationSign = Math.Sign(intDurationErr)
         intDurationSteps = Math.Abs(intDurationErr)
 
-        frmMaster.Flash.SetOutput(5, 0)
-        frmMaster.Flash.SetOutput(6, 0)
-        frmMaster.Flash.SetOutput(3, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantDuration, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantPulse, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 0)
 
         If intDurationSign > 0 Then
-            frmMaster.Flash.SetOutput(4, 1)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantDir, 1)
         Else
-            frmMaster.Flash.SetOutput(4, 0)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantDir, 0)
         End If
 
 
-        frmMaster.Flash.SetOutput(5, 1)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantDuration, 1)
 
         For intDurationCount As Int32 = 1 To intDurationSteps
-            frmMaster.Flash.SetOutput(3, 1)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 1)
             Wait(0.01)
-            frmMaster.Flash.SetOutput(3, 0)
+            frmMaster.Flash.SetOutput(EOutputs.O_CoolantStep, 0)
             Wait(0.01)
         Next
 
-        frmMaster.Flash.SetOutput(5, 0)
+        frmMaster.Flash.SetOutput(EOutputs.O_CoolantDuration, 0)
 
         intDuration = intNewDuration
 
