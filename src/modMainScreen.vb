@@ -339,14 +339,14 @@ NoFile:
                 ' means black, anything else silver. The pictures below use intCurrentJob rather
                 ' than args(3).
                 Dim strFile As String = System.IO.Path.GetFileNameWithoutExtension(jobs(RPM(RPMNow).args(3)).strRVOCFilename)
-                Dim dblInSideDia As Double
+                Dim dblMinWaxLength As Double
                 'Show the text
                 If RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckH Or RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckV Then
                     ' The minimum wax length is only shown for the chuck fixtures.
-                    dblInSideDia = GetMinWaxLength()
+                    dblMinWaxLength = GetMinWaxLength()
                     strt = "The toolpath width is " & jobs(intCurrentJob).dblToolPathWidth & "mm." & vbCrLf & vbCrLf & _
                         "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax " & _
-                        "(at least " & dblInSideDia & "mm long) for model " & _
+                        "(at least " & dblMinWaxLength & "mm long) for model " & _
                          strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                 ElseIf (RPM(RPMNow).args(0) = EFixtureJob.CenterHubH Or RPM(RPMNow).args(0) = EFixtureJob.CenterHubV) And strSerialCenterHub <> String.Empty Then
                     strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
@@ -1157,8 +1157,8 @@ NoFile:
     ''' Sets the action picture and stores it in currentPicAction, which MainOK_Click uses to decide
     ''' whether the doors are checked first. bolSkip only controls whether Skip is visible.
     ''' </summary>
-    Public Sub SetButtons(ByVal bolOK As EButtonType, ByVal bolSkip As Boolean)
-        Select Case bolOK
+    Public Sub SetButtons(ByVal enumButtonType As EButtonType, ByVal bolSkip As Boolean)
+        Select Case enumButtonType
             Case EButtonType.ButtonConfirm
                 frmMaster.PicAction.Image = My.Resources.ActionCONFIRM
                 currentPicAction = EButtonType.ButtonConfirm
@@ -1469,17 +1469,17 @@ NoFile:
                 TaskNow = ETasks.MovingToHome
                 ' The result of GetMinManualX is held as Object and passed straight to JogMove.
                 Dim dblX As Object = GetMinManualX()
-                ' dblInSideDia holds half of dblWaxOutsideDia. When it is 0, Z is -75 plus the
+                ' dblWaxRadius holds half of dblWaxOutsideDia. When it is 0, Z is -75 plus the
                 ' cutter length.
-                Dim dblInSideDia As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2
+                Dim dblWaxRadius As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2
                 Dim dblZ As Double = -75
-                If dblInSideDia = 0 Then
+                If dblWaxRadius = 0 Then
                     'If no wax, just align with fixture top
                     frmMaster.Flash.JogMove(1, dblX, MainCenter1.Y, dblZ + CutterV.Length, MainCenter1.A, 0, 600, 360)
                 Else
                     ' For example, MainCenter1.Z -120, half diameter 15 and length 40 give -120 +
                     ' 15 + 40 + 20 = -45. A length of 100 would give 15, which is capped to -5.
-                    Dim dblZBuffer As Double = MainCenter1.Z + dblInSideDia + CutterV.Length + 20
+                    Dim dblZBuffer As Double = MainCenter1.Z + dblWaxRadius + CutterV.Length + 20
                     If dblZBuffer > -5 Then dblZBuffer = -5    'Just in case the dblZBuffer goes higher than -5, which it shouldn't as long as the wax is long enough
                     frmMaster.Flash.JogMove(1, dblX, MainCenter1.Y, dblZBuffer, MainCenter1.A, 0, 600, 360)
                 End If
@@ -1528,8 +1528,8 @@ NoFile:
         Else
             ' OverwritePrompt asks again if the chosen name exists. The copy-then-delete follows
             ' the same rule as above.
-            Dim sdiaOpenFile As New SaveFileDialog
-            With sdiaOpenFile
+            Dim sdiaSaveFile As New SaveFileDialog
+            With sdiaSaveFile
                 .DefaultExt = "rvoc"
                 .InitialDirectory = CompMoveDir
                 .FileName = IO.Path.GetFileName(sourceFilePath)
@@ -1538,14 +1538,14 @@ NoFile:
                 .OverwritePrompt = True
                 .Title = "Save As..."
             End With
-            If sdiaOpenFile.ShowDialog = DialogResult.OK Then
-                If Not String.IsNullOrEmpty(sdiaOpenFile.FileName) Then
-                    IO.File.Copy(sourceFilePath, sdiaOpenFile.FileName, True)
+            If sdiaSaveFile.ShowDialog = DialogResult.OK Then
+                If Not String.IsNullOrEmpty(sdiaSaveFile.FileName) Then
+                    IO.File.Copy(sourceFilePath, sdiaSaveFile.FileName, True)
                     IO.File.Delete(sourceFilePath)
                 End If
             End If
-            sdiaOpenFile.Dispose()
-            sdiaOpenFile = Nothing
+            sdiaSaveFile.Dispose()
+            sdiaSaveFile = Nothing
         End If
     End Sub
 
