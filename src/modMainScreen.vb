@@ -1234,8 +1234,7 @@ NoFile:
                 frmMaster.GoOnline()
             Case EInstructionScreen.LoadRVOC
                 If TaskNow = ETasks.Finished Then
-                    Dim res As DialogResult = diaFileBrowser.ShowDialog()
-                    If res = DialogResult.OK Then
+                    If diaFileBrowser.ShowDialog() = DialogResult.OK Then
                         LogWrite(ELogEvent.leOpen)
                         LoadRVOCFile()
                     End If
