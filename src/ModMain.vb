@@ -332,9 +332,7 @@ Module modMain
 
         ' This is True if any of the given flags is set, not only when all of them are. A missing
         ' file returns False.
-        Dim bolReturn As Boolean = ((attr And attribute) > 0)
-
-        Return bolReturn
+        Return ((attr And attribute) > 0)
 
     End Function
 
