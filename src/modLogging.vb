@@ -368,34 +368,34 @@ Module modLogging
                 strCurrentVariable = "WaxCalBlock_09_YOffsetLeft"
                 ' Val reads the leading number and ignores the rest, always using a period as the
                 ' decimal mark. Empty or non-numeric text gives 0, and "1.5mm" gives 1.5.
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtYOffsetLeft_Box9.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtYOffsetLeft_Box9.Text)
             Case ELogVariable.lvWaxCal2
                 strCurrentVariable = "WaxCalBlock_10_YOffsetRight"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtYOffsetRight_Box10.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtYOffsetRight_Box10.Text)
             Case ELogVariable.lvWaxCal3
                 strCurrentVariable = "WaxCalBlock_07_BoxY"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtBoxY_Box7.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtBoxY_Box7.Text)
             Case ELogVariable.lvWaxCal4
                 strCurrentVariable = "WaxCalBlock_08_BoxZ"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtBoxZ_Box8.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtBoxZ_Box8.Text)
             Case ELogVariable.lvWaxCal5
                 strCurrentVariable = "WaxCalBlock_01_Wall0"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtWall0_Box1.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtWall0_Box1.Text)
             Case ELogVariable.lvWaxCal6
                 strCurrentVariable = "WaxCalBlock_03_Wall1"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtWall1_Box3.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtWall1_Box3.Text)
             Case ELogVariable.lvWaxCal7
                 strCurrentVariable = "WaxCalBlock_04_Wall2"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtWall2_Box4.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtWall2_Box4.Text)
             Case ELogVariable.lvWaxCal8
                 strCurrentVariable = "WaxCalBlock_02_Wall3"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtWall3_Box2.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtWall3_Box2.Text)
             Case ELogVariable.lvWaxCal9
                 strCurrentVariable = "WaxCalBlock_05_XTop"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtXTop_Box5.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtXTop_Box5.Text)
             Case ELogVariable.lvWaxCal10
                 strCurrentVariable = "WaxCalBlock_06_XBase"
-                dblCurrentVariable = CDbl(Val(diaWaxCalibrationBlock.txtXBase_Box6.Text))
+                dblCurrentVariable = Val(diaWaxCalibrationBlock.txtXBase_Box6.Text)
             Case ELogVariable.lvWaxCal1YDelta
                 strCurrentVariable = "dblWaxCalYDelta"
                 dblCurrentVariable = diaWaxCalibrationBlock.dblWaxCalYDelta
