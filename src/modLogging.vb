@@ -486,7 +486,6 @@ Module modLogging
 
         Try
             Dim srRead As New StreamReader(My.Application.Info.DirectoryPath & "\homingLog.csv")
-            Dim intIndex As Integer = 1
             Do Until srRead.EndOfStream
                 Dim strCurrentRecord As String = srRead.ReadLine
                 Dim strCurrentVariables() As String = strCurrentRecord.Split(";"c)
