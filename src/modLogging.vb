@@ -680,10 +680,10 @@ Module modLogging
             ' The daily log files are added one by one under their own names. Subfolders of Log
             ' are not included.
             Dim dirLogFiles As New IO.DirectoryInfo(My.Application.Info.DirectoryPath & "\Log")
-            Dim filAttributes As IO.FileInfo() = dirLogFiles.GetFiles()
+            Dim filLogFiles As IO.FileInfo() = dirLogFiles.GetFiles()
 
-            For i As Integer = 0 To filAttributes.Length - 1
-                fileZip.ZipFileAddFile(My.Application.Info.DirectoryPath & "\Log", filAttributes(i).Name)
+            For i As Integer = 0 To filLogFiles.Length - 1
+                fileZip.ZipFileAddFile(My.Application.Info.DirectoryPath & "\Log", filLogFiles(i).Name)
             Next
             fileZip.ZipFileClose()
             SaveLogs = True
