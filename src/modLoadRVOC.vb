@@ -265,7 +265,7 @@ Module modLoadRVOC
 
         Dim revisionNow As Double
 
-        Dim liReturn As Boolean = True
+        Dim bolValid As Boolean = True
 
         If doExtract Then
             ExtractRevoFile(strRVOCFilename, strRVOCDir1, "*.ini")
@@ -282,10 +282,10 @@ Module modLoadRVOC
                 MsgBox("This revo file version " & revisionNow & " is not supported.", MsgBoxStyle.Critical, "Revo")
                 LogWrite("Unsupported revo file version", ELogMessageType.lmtError)
             End If
-            liReturn = False
+            bolValid = False
         End If
 
-        IsValidRVOC = liReturn
+        IsValidRVOC = bolValid
 
     End Function
 
