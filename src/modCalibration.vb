@@ -951,14 +951,13 @@ Module modCalibration
 		If IsNothing(jobs) OrElse jobs.Length <= 0 OrElse intCurrentJob >= jobs.Length Then
 			frmMaster.Flash.JogMove(1, ManualX, 0, 0, 0, 0, 600, 360)
 		Else
-			Dim waxDia As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2.0
+			Dim waxRadius As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2.0
 
-			If waxDia = 0 Then
+			If waxRadius = 0 Then
 				frmMaster.Flash.JogMove(1, ManualX, MainCenter1.Y, MainCenter1.Z + CutterV.Length + 30, MainCenter1.A, 0, 600, 360)
 			Else
-				' waxDia holds the radius. The clearance is the radius plus the cutter length plus
-				' 20, capped at -5: Z -135, radius 10 and cutter 25 give -80.
-				Dim z As Double = MainCenter1.Z + waxDia + CutterV.Length + 20
+				' The clearance is the radius plus the cutter length plus 20, capped at -5: Z -135, radius 10 and cutter 25 give -80.
+				Dim z As Double = MainCenter1.Z + waxRadius + CutterV.Length + 20
 				If z > -5 Then z = -5
 				frmMaster.Flash.JogMove(1, ManualX, MainCenter1.Y, z, MainCenter1.A, 0, 600, 360)
 			End If
