@@ -804,17 +804,17 @@ Module modCalibration
 	Public Sub SaveFixtureOffsets()
 		
 		Dim strFilenameConfig As String
-		Dim lngIcount As Integer
+		Dim i As Integer
 		
 		Call LogWrite("Saving fixture offsets...", ELogMessageType.lmtInformation)
 		
 		strFilenameConfig = My.Application.Info.DirectoryPath & "\Revo-02.stp"
 		
-		For lngIcount = 0 To 17
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.0", CStr(FixOffsets(lngIcount).X))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.1", CStr(FixOffsets(lngIcount).Y))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.2", CStr(FixOffsets(lngIcount).Z))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.3", CStr(FixOffsets(lngIcount).A))
+		For i = 0 To 17
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.0", CStr(FixOffsets(i).X))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.1", CStr(FixOffsets(i).Y))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.2", CStr(FixOffsets(i).Z))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.3", CStr(FixOffsets(i).A))
 		Next
 		
 		' The tool Z offset is read back from the controller, not taken from CutterV.Length.
