@@ -38,9 +38,9 @@ Public Class diaLogViewerHoming
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' This copies the log file itself, so the saved CSV keeps file order, not the grid's
             ' sort. If the file is missing, nothing is saved.
-            Dim tempFName As String = My.Application.Info.DirectoryPath & "\homingLog.csv"
-            If File.Exists(tempFName) Then
-                File.Copy(tempFName, SaveFileDialog1.FileName, True)
+            Dim logFileName As String = My.Application.Info.DirectoryPath & "\homingLog.csv"
+            If File.Exists(logFileName) Then
+                File.Copy(logFileName, SaveFileDialog1.FileName, True)
             End If
         End If
 
