@@ -23,7 +23,7 @@ Public Class diaPreferences
         doCompleteMove = chkDoCompleteMove.Checked
     End Sub
 
-    Private Sub butCompleteMoveFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCompleteMovePath.Click
+    Private Sub butCompleteMovePath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCompleteMovePath.Click
         Dim newFolderBrowser As New FolderBrowserDialog
         With newFolderBrowser
             .RootFolder = Environment.SpecialFolder.Desktop
