@@ -804,17 +804,17 @@ Module modCalibration
 	Public Sub SaveFixtureOffsets()
 		
 		Dim strFilenameConfig As String
-		Dim lngIcount As Integer
+		Dim i As Integer
 		
 		Call LogWrite("Saving fixture offsets...", ELogMessageType.lmtInformation)
 		
 		strFilenameConfig = My.Application.Info.DirectoryPath & "\Revo-02.stp"
 		
-		For lngIcount = 0 To 17
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.0", CStr(FixOffsets(lngIcount).X))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.1", CStr(FixOffsets(lngIcount).Y))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.2", CStr(FixOffsets(lngIcount).Z))
-			Call INIWrite(strFilenameConfig, "fixture" & CStr(lngIcount), "m_offGeom.3", CStr(FixOffsets(lngIcount).A))
+		For i = 0 To 17
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.0", CStr(FixOffsets(i).X))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.1", CStr(FixOffsets(i).Y))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.2", CStr(FixOffsets(i).Z))
+			Call INIWrite(strFilenameConfig, "fixture" & CStr(i), "m_offGeom.3", CStr(FixOffsets(i).A))
 		Next
 		
 		' The tool Z offset is read back from the controller, not taken from CutterV.Length.
@@ -951,14 +951,13 @@ Module modCalibration
 		If IsNothing(jobs) OrElse jobs.Length <= 0 OrElse intCurrentJob >= jobs.Length Then
 			frmMaster.Flash.JogMove(1, ManualX, 0, 0, 0, 0, 600, 360)
 		Else
-			Dim waxDia As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2.0
+			Dim waxRadius As Double = jobs(intCurrentJob).dblWaxOutsideDia / 2.0
 
-			If waxDia = 0 Then
+			If waxRadius = 0 Then
 				frmMaster.Flash.JogMove(1, ManualX, MainCenter1.Y, MainCenter1.Z + CutterV.Length + 30, MainCenter1.A, 0, 600, 360)
 			Else
-				' waxDia holds the radius. The clearance is the radius plus the cutter length plus
-				' 20, capped at -5: Z -135, radius 10 and cutter 25 give -80.
-				Dim z As Double = MainCenter1.Z + waxDia + CutterV.Length + 20
+				' The clearance is the radius plus the cutter length plus 20, capped at -5: Z -135, radius 10 and cutter 25 give -80.
+				Dim z As Double = MainCenter1.Z + waxRadius + CutterV.Length + 20
 				If z > -5 Then z = -5
 				frmMaster.Flash.JogMove(1, ManualX, MainCenter1.Y, z, MainCenter1.A, 0, 600, 360)
 			End If
