@@ -15,8 +15,8 @@ Public Class diaFileBrowser
     Dim _DoJobs1 As New ArrayList
     Dim _DoJobs2 As New ArrayList
 
-    Dim isDuelCapable1 As Boolean = False
-    Dim isDuelCapable2 As Boolean = False
+    Dim isDualCapable1 As Boolean = False
+    Dim isDualCapable2 As Boolean = False
 
     Dim fileInfos As New ArrayList
 
@@ -257,7 +257,7 @@ Public Class diaFileBrowser
 
         ' This must run before the job list below is built, because it extracts the revo.ini that
         ' the loop reads.
-        isDuelCapable1 = TestDuelCapable1()
+        isDualCapable1 = TestDualCapable1()
 
         Dim fileInfo As System.IO.FileInfo = CType(fileInfos(previewSelected), System.IO.FileInfo)
         Filename1 = fileInfo.FullName
@@ -268,7 +268,7 @@ Public Class diaFileBrowser
 
         DrawPreviewSelected()
 
-        If isDuelCapable1 = True Then
+        If isDualCapable1 = True Then
 
             scFileBrowserFilesControlsDetails.Panel2Collapsed = False
 
@@ -381,7 +381,7 @@ Public Class diaFileBrowser
 
         butOpen.Enabled = True
 
-        isDuelCapable2 = TestDuelCapable2()
+        isDualCapable2 = TestDualCapable2()
 
         Dim fileInfo As System.IO.FileInfo = CType(fileInfos(previewSelected), System.IO.FileInfo)
         Filename2 = fileInfo.FullName
@@ -391,7 +391,7 @@ Public Class diaFileBrowser
 
         DrawPreviewSelected()
 
-        If isDuelCapable2 = True Then
+        If isDualCapable2 = True Then
 
             scFileBrowserFilesControlsDetails.Panel2Collapsed = False
 
@@ -682,15 +682,15 @@ Public Class diaFileBrowser
 
             ' Loading file 2 is offered only when file 1 is loaded and dual-capable, and the
             ' highlighted package also has a dual-fixture job.
-            If String.IsNullOrEmpty(Filename1) = True Or isDuelCapable1 = False Then
+            If String.IsNullOrEmpty(Filename1) = True Or isDualCapable1 = False Then
 
                 SetPreviewSelectedSingleMode()
 
             Else
 
-                If TestDuelCapable1() = True Then
+                If TestDualCapable1() = True Then
 
-                    SetPreviewSelectedDuelMode()
+                    SetPreviewSelectedDualMode()
 
                 Else
 
@@ -778,9 +778,9 @@ Public Class diaFileBrowser
     ''' labels "Dual 3 Sided". The scan stops at the first match. A count of 0 or less returns
     ''' False.
     ''' </summary>
-    Private Function TestDuelCapable1() As Boolean
+    Private Function TestDualCapable1() As Boolean
 
-        Dim isVRDUC As Boolean = False
+        Dim isDualCapable As Boolean = False
         Dim fileInfo As System.IO.FileInfo = CType(fileInfos(previewSelected), System.IO.FileInfo)
 
         ' Only revo.ini is extracted. The callers then read this same file from strRVOCDir1.
@@ -792,23 +792,23 @@ Public Class diaFileBrowser
         Dim jobCounter As Integer = 1
         Dim jobFixture As Integer = 0
 
-        Do While jobCounter <= jobCount And isVRDUC = False
+        Do While jobCounter <= jobCount And isDualCapable = False
 
             jobFixture = fixs(INIRead(strRVOCDir1 & "\revo.ini", "Job" & CStr(jobCounter), "Fixture"))
 
-            If jobFixture = 7 Then isVRDUC = True
+            If jobFixture = 7 Then isDualCapable = True
 
             jobCounter += 1
 
         Loop
 
-        Return isVRDUC
+        Return isDualCapable
 
     End Function
 
-    Private Function TestDuelCapable2() As Boolean
+    Private Function TestDualCapable2() As Boolean
 
-        Dim isVRDUC As Boolean = False
+        Dim isDualCapable As Boolean = False
         Dim fileInfo As System.IO.FileInfo = CType(fileInfos(previewSelected), System.IO.FileInfo)
 
         ExtractRevoFile(fileInfo.FullName, strRVOCDir2, "*.ini")
@@ -819,17 +819,17 @@ Public Class diaFileBrowser
         Dim jobCounter As Integer = 1
         Dim jobFixture As Integer = 0
 
-        Do While jobCounter <= jobCount And isVRDUC = False
+        Do While jobCounter <= jobCount And isDualCapable = False
 
             jobFixture = fixs(INIRead(strRVOCDir2 & "\revo.ini", "Job" & CStr(jobCounter), "Fixture"))
 
-            If jobFixture = 7 Then isVRDUC = True
+            If jobFixture = 7 Then isDualCapable = True
 
             jobCounter += 1
 
         Loop
 
-        Return isVRDUC
+        Return isDualCapable
 
     End Function
 
@@ -844,7 +844,7 @@ Public Class diaFileBrowser
 
     End Sub
 
-    Private Sub SetPreviewSelectedDuelMode()
+    Private Sub SetPreviewSelectedDualMode()
 
         butLoadRevoFile1.Text = "Load Revo File 1"
         ' A height of 163 uncovers butLoadRevoFile2, which occupies y = 141 to 161.
