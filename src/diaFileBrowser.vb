@@ -194,10 +194,8 @@ Public Class diaFileBrowser
             Try
 
                 Dim dirInfo As New System.IO.DirectoryInfo(e.Node.Path + "\")
-                Dim fileSystemInfos() As System.IO.FileSystemInfo
-                fileSystemInfos = dirInfo.GetFileSystemInfos("*.rvoc")
 
-                For Each fileSystemInfo As System.IO.FileSystemInfo In fileSystemInfos
+                For Each fileSystemInfo As System.IO.FileSystemInfo In dirInfo.GetFileSystemInfos("*.rvoc")
 
                     If CheckFileAttribute(fileSystemInfo.FullName, IO.FileAttributes.Hidden) = False And IsValidRVOC(fileSystemInfo.FullName, strRVOCDir1, True, False) = True Then fileInfos.Add(fileSystemInfo)
 
