@@ -120,10 +120,7 @@ Class diaHomingReport
         End If
     End Function
     Public Function WarningTest() As Boolean
-        Dim ReturnValue As Boolean
-        ReturnValue = False
         ' Or, not OrElse, so all four tests always run.
-        ReturnValue = WarningTestX() Or WarningTestY() Or WarningTestZ() Or WarningTestA()
-        WarningTest = ReturnValue
+        WarningTest = WarningTestX() Or WarningTestY() Or WarningTestZ() Or WarningTestA()
     End Function
 End Class
