@@ -4,12 +4,12 @@ Public Class diaHubCalA
 
     Public offset As Double
 
-    Dim zs As Integer
+    Dim selectedMark As Integer
 
     Private Sub diaHubCalA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         offset = 0
         ' Mark 10 is the centre mark, so the dialog opens with offset 0.
-        zs = 10
+        selectedMark = 10
         CalculateOffset()
         LogWrite("Hub calibration (A) opened", ELogMessageType.lmtInformation)
     End Sub
@@ -27,11 +27,11 @@ Ang = Deg(Ang)
 
 ' Int floors, so a click at 180 degrees gives 12 - 1.5 = 10.5, which becomes mark 10, the centre
 ' mark.
-zs = Int(Ang / 15 - 1.5)
+selectedMark = Int(Ang / 15 - 1.5)
 
-' The clamp keeps zs within the 21 marks, 0 to 20, that CalculateOffset draws.
-If zs < 0 Then zs = 0
-If zs > 20 Then zs = 20
+' The clamp keeps selectedMark within the 21 marks, 0 to 20, that CalculateOffset draws.
+If selectedMark < 0 Then selectedMark = 0
+If selectedMark > 20 Then selectedMark = 20
 
 CalculateOffset()
 
@@ -89,14 +89,14 @@ End Sub
 
             PenAtick.Width = 2
             g.DrawEllipse(PenAtick, 150 + 136 * s - 7, 150 + 136 * C2 - 7, 14, 14)
-            If c = zs Then
+            If c = selectedMark Then
                 g.FillEllipse(BrushH, 150 + 136 * s - 4, 150 + 136 * C2 - 4, 8, 8)
             End If
 
             Dim ct As Double
             ' Each side mark is shifted 0.2 degrees per step from the selected mark, so only mark
-            ' zs lines up with its edge tick.
-            ct = (0 - (c - zs)) * 0.2
+            ' selectedMark lines up with its edge tick.
+            ct = (0 - (c - selectedMark)) * 0.2
             Dim cl As Single
             cl = 80
             ' Marks 4, 10 and 16 get longer lines.
@@ -112,7 +112,7 @@ End Sub
         g.TranslateTransform(-150, -150, Drawing2D.MatrixOrder.Append)
         ' The hub drawing turns about the image centre (150, 150) by 0.2 degrees per step away
         ' from mark 10.
-        g.RotateTransform((0 - (zs - 10)) * 0.2, Drawing2D.MatrixOrder.Append)
+        g.RotateTransform((0 - (selectedMark - 10)) * 0.2, Drawing2D.MatrixOrder.Append)
         g.TranslateTransform(150, 150, Drawing2D.MatrixOrder.Append)
 
         Dim BrushDark1 As New SolidBrush(Color.FromArgb(15, 70, 15))
@@ -144,7 +144,7 @@ End Sub
         If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = MyImage
         ' Mark 10 gives 0, mark 0 gives -1.0 and mark 20 gives 1.0, in steps of 0.1.
-        offset = (zs - 10) * 0.1
+        offset = (selectedMark - 10) * 0.1
 
         lblAOffsetVal.Text = CStr(offset)
 
