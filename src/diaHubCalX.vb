@@ -143,7 +143,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.A3_1)
             Dim Bm2 As New Bitmap(My.Resources.A3_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickA3.Image = newBm
         Else
             lblTickA3.Image = My.Resources.A3_1
@@ -154,7 +154,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.A2_1)
             Dim Bm2 As New Bitmap(My.Resources.A2_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickA2.Image = newBm
         Else
             lblTickA2.Image = My.Resources.A2_1
@@ -166,7 +166,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.A1_1)
             Dim Bm2 As New Bitmap(My.Resources.A1_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickA1.Image = newBm
         Else
             lblTickA1.Image = My.Resources.A1_1
@@ -178,7 +178,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.Zero_1)
             Dim Bm2 As New Bitmap(My.Resources.Zero_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTick0.Image = newBm
         Else
             lblTick0.Image = My.Resources.Zero_1
@@ -190,7 +190,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.B1_1)
             Dim Bm2 As New Bitmap(My.Resources.B1_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickB1.Image = newBm
         Else
             lblTickB1.Image = My.Resources.B1_1
@@ -201,7 +201,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.B2_1)
             Dim Bm2 As New Bitmap(My.Resources.B2_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickB2.Image = newBm
         Else
             lblTickB2.Image = My.Resources.B2_1
@@ -213,7 +213,7 @@ Public Class diaHubCalX
             Dim Bm1 As New Bitmap(My.Resources.B3_1)
             Dim Bm2 As New Bitmap(My.Resources.B3_3)
             Dim newBm As New Bitmap(24, 25)
-            Call Me.alpha(Bm1, Bm2, newBm, alpha, 1 - alpha)
+            Call BlendBitmaps(Bm1, Bm2, newBm, alpha, 1 - alpha)
             lblTickB3.Image = newBm
         Else
             lblTickB3.Image = My.Resources.B3_1
@@ -221,7 +221,7 @@ Public Class diaHubCalX
 
     End Sub
 
-    Private Sub alpha(ByVal B1 As Bitmap, ByVal B2 As Bitmap, ByVal B3 As Bitmap, ByVal A0 As Double, ByVal A1 As Double)
+    Private Sub BlendBitmaps(ByVal B1 As Bitmap, ByVal B2 As Bitmap, ByVal B3 As Bitmap, ByVal A0 As Double, ByVal A1 As Double)
         Dim c1 As Color
         Dim r1, g1, blue1 As Byte
         Dim c2 As Color
@@ -252,21 +252,21 @@ Public Class diaHubCalX
     End Sub
 
     Private Sub drawslide()
-        Dim input As New Bitmap(24, 192)
-        Dim g = Graphics.FromImage(input)
+        Dim sliderImage As New Bitmap(24, 192)
+        Dim g = Graphics.FromImage(sliderImage)
         g.SmoothingMode = SmoothingMode.AntiAlias
         Dim orangePen As New Pen(Color.FromArgb(247, 132, 41), 2)
         g.DrawLine(orangePen, 12, 12, 12, 180)
-        Dim orangePen2 As New SolidBrush(Color.FromArgb(247, 132, 41))
+        Dim orangeBrush As New SolidBrush(Color.FromArgb(247, 132, 41))
         Dim slideposition As New Integer
         ' Inverse of the slider mapping: offset 3 puts the knob at 12 and offset -3 at 180, the
         ' two ends of the track line; offset 0 gives 96.
         slideposition = Int(12 + (3 - offset) * 28)
-        g.FillEllipse(orangePen2, 6, slideposition - 6, 12, 12)
+        g.FillEllipse(orangeBrush, 6, slideposition - 6, 12, 12)
         g.Dispose()
         orangePen.Dispose()
-        orangePen2.Dispose()
+        orangeBrush.Dispose()
         If Me.PictureBox1.Image IsNot Nothing Then Me.PictureBox1.Image.Dispose()
-        Me.PictureBox1.Image = input
+        Me.PictureBox1.Image = sliderImage
     End Sub
 End Class
