@@ -86,13 +86,13 @@ Partial Public Class usrRound
         Redraw()
     End Sub
 
-    Private Sub picB1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseDown
+    Private Sub picBackground_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             CheckMouse(e.X, e.Y)
         End If
     End Sub
 
-    Private Sub picB1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseMove
+    Private Sub picBackground_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             CheckMouse(e.X, e.Y)
         End If
@@ -102,7 +102,7 @@ Partial Public Class usrRound
     ''' <summary>
     ''' Raised when any mouse button is released, not only the left one that drags.
     ''' </summary>
-    Private Sub picB1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseUp
+    Private Sub picBackground_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBackground.MouseUp
         RaiseEvent MUp(Value)
     End Sub
 
