@@ -115,16 +115,16 @@ Public Class diaWaxCalibrationBlock
 
         ' Firstly check that the data is numeric
 
-        If Not modMain.IsInputValid(CStr(txtWall0_Box1.Text), _
-                                    CStr(txtWall1_Box3.Text), _
-                                    CStr(txtWall2_Box4.Text), _
-                                    CStr(txtWall3_Box2.Text), _
-                                    CStr(txtXTop_Box5.Text), _
-                                    CStr(txtXBase_Box6.Text), _
-                                    CStr(txtBoxY_Box7.Text), _
-                                    CStr(txtBoxZ_Box8.Text), _
-                                    CStr(txtYOffsetLeft_Box9.Text), _
-                                    CStr(txtYOffsetRight_Box10.Text)) Then
+        If Not modMain.IsInputValid(txtWall0_Box1.Text, _
+                                    txtWall1_Box3.Text, _
+                                    txtWall2_Box4.Text, _
+                                    txtWall3_Box2.Text, _
+                                    txtXTop_Box5.Text, _
+                                    txtXBase_Box6.Text, _
+                                    txtBoxY_Box7.Text, _
+                                    txtBoxZ_Box8.Text, _
+                                    txtYOffsetLeft_Box9.Text, _
+                                    txtYOffsetRight_Box10.Text) Then
 
             IsInputValid = False
             Exit Function
