@@ -1,6 +1,5 @@
 Namespace My.Resources
 
-    ' Images of the program; each is a blank 32 x 32 placeholder in Resources.resx.
     Friend Module Resources
 
         Private resourceMan As Global.System.Resources.ResourceManager
