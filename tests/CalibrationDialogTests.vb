@@ -1,4 +1,4 @@
-''' <summary>The calibration dialogs, keys and show-location moves (jobs 15, 19-22, 27, 28, 31, 32).</summary>
+''' <summary>The calibration dialogs, keys and show-location moves.</summary>
 Public Class CalibrationDialogTests
 
     ''' <summary>Presses a picture label, holds it, releases it, and waits for the mill to be idle.</summary>

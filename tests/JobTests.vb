@@ -1,4 +1,4 @@
-''' <summary>Opening a job file and milling it through the program's pages (jobs 5-9 and 14).</summary>
+''' <summary>Opening a job file and milling it through the program's pages.</summary>
 Public Class JobTests
     Private Shared ReadOnly OneJobPages As String() = {"RemoveAllFixtures", "SetCutter",
         "MovingSpindleToVCutterLoadPosition", "MillMoving", "LoadVCutter", "MillMoving",
