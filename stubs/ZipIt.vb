@@ -14,10 +14,10 @@ Namespace ZipIt
 
         ' A missing archive opens as one with no entries.
         Public Sub New(ByVal zipPath As String)
-            If File.Exists(Fix(zipPath)) Then zip = New ZipArchive(New FileStream(Fix(zipPath), FileMode.Open, FileAccess.Read, FileShare.Read), ZipArchiveMode.Read)
+            If File.Exists(NativePath(zipPath)) Then zip = New ZipArchive(New FileStream(NativePath(zipPath), FileMode.Open, FileAccess.Read, FileShare.Read), ZipArchiveMode.Read)
         End Sub
 
-        Private Shared Function Fix(ByVal p As String) As String
+        Private Shared Function NativePath(ByVal p As String) As String
             Return p.Replace("\"c, Path.DirectorySeparatorChar)
         End Function
 
@@ -31,15 +31,15 @@ Namespace ZipIt
         End Function
 
         Public Sub ZipFileExtractFile(ByVal i As Integer, ByVal outFile As String)
-            zip.Entries(i).ExtractToFile(Fix(outFile), True)
+            zip.Entries(i).ExtractToFile(NativePath(outFile), True)
         End Sub
 
         Public Sub ZipFileCreate(ByVal zipPath As String)
-            zip = New ZipArchive(New FileStream(Fix(zipPath), FileMode.Create), ZipArchiveMode.Create)
+            zip = New ZipArchive(New FileStream(NativePath(zipPath), FileMode.Create), ZipArchiveMode.Create)
         End Sub
 
         Public Sub ZipFileAddFile(ByVal folder As String, ByVal fileName As String)
-            Using src As New FileStream(Fix(folder & "\" & fileName), FileMode.Open, FileAccess.Read, FileShare.ReadWrite), dst As Stream = zip.CreateEntry(fileName).Open()
+            Using src As New FileStream(NativePath(folder & "\" & fileName), FileMode.Open, FileAccess.Read, FileShare.ReadWrite), dst As Stream = zip.CreateEntry(fileName).Open()
                 src.CopyTo(dst)
             End Using
         End Sub
