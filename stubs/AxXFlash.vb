@@ -97,8 +97,8 @@ Namespace AxXFLASHLib
 
         Private Class Motion
             Public Kind As MKind, Relative As Boolean, Started As Boolean
-            Public V(3) As Double, From(3) As Double, Lin As Double, Rot As Double
-            Public Axis As Integer, Dir As Integer, N As Integer, K As Integer
+            Public Target(3) As Double, From(3) As Double, Lin As Double, Rot As Double
+            Public Axis As Integer, Dir As Integer, Ticks As Integer, TicksDone As Integer
             Public Abs As Boolean, Feed As Double
         End Class
 
@@ -109,7 +109,7 @@ Namespace AxXFLASHLib
         Private ReadOnly steps As New Queue(Of Action)
         Private ReadOnly motions As New List(Of Motion)
         Private busy As Boolean, outPending As Boolean, online As Boolean
-        Private ReadOnly M(3) As Double, O(3) As Double
+        Private ReadOnly machine(3) As Double, origin(3) As Double
         Friend feedOverride As Double = 1
 
         ' The loaded program: lines, line pointer (1-based) and, per line n, the state after it.
@@ -239,7 +239,7 @@ Namespace AxXFLASHLib
         Public Sub Initialize()
             tmr.Stop()
             steps.Clear() : motions.Clear()
-            Array.Clear(M, 0, 4) : Array.Clear(O, 0, 4)
+            Array.Clear(machine, 0, 4) : Array.Clear(origin, 0, 4)
             Array.Clear(Inputs, 0, 16) : Array.Clear(Outputs, 0, 16)
             online = False : busy = False : outPending = False : feedOverride = 1
             prog = Nothing : ptr = 1
@@ -259,30 +259,30 @@ Namespace AxXFLASHLib
         End Sub
 
         Public Function GetMX() As Double
-            Return M(0)
+            Return machine(0)
         End Function
 
         Public Function GetMY() As Double
-            Return M(1)
+            Return machine(1)
         End Function
 
         Public Function GetMZ() As Double
-            Return M(2)
+            Return machine(2)
         End Function
 
         Public Function GetMA() As Double
-            Return M(3)
+            Return machine(3)
         End Function
 
         Public Sub ZeroMachineCoordinates()
-            Array.Clear(M, 0, 4)
+            Array.Clear(machine, 0, 4)
             Post(AddressOf RaisePos)
         End Sub
 
         Public Sub SetProgramCoordinates(ByVal x As Double, ByVal y As Double, ByVal z As Double, ByVal a As Double)
             Dim p() As Double = {x, y, z, a}
             For i As Integer = 0 To 3
-                O(i) = M(i) - p(i)
+                origin(i) = machine(i) - p(i)
             Next
             Post(AddressOf RaisePos)
         End Sub
@@ -292,7 +292,7 @@ Namespace AxXFLASHLib
         Public Sub JogMove(ByVal mode As Integer, ByVal x As Double, ByVal y As Double, ByVal z As Double, ByVal a As Double,
                            ByVal flag As Integer, ByVal linSpeed As Double, ByVal rotSpeed As Double)
             If Offline() Then Return
-            motions.Add(New Motion With {.Kind = MKind.Move, .Relative = (mode = 3), .V = {x, y, z, a}, .Lin = linSpeed, .Rot = rotSpeed})
+            motions.Add(New Motion With {.Kind = MKind.Move, .Relative = (mode = 3), .Target = {x, y, z, a}, .Lin = linSpeed, .Rot = rotSpeed})
         End Sub
 
         Public Sub JogStart(ByVal axis As Integer, ByVal dir As Integer, ByVal speed As Double)
@@ -446,7 +446,7 @@ Namespace AxXFLASHLib
         End Sub
 
         Private Function ProgPos() As Double()
-            Return {M(0) - O(0), M(1) - O(1), M(2) - O(2), M(3) - O(3)}
+            Return {machine(0) - origin(0), machine(1) - origin(1), machine(2) - origin(2), machine(3) - origin(3)}
         End Function
 
         Private Sub RaisePos()
@@ -466,24 +466,24 @@ Namespace AxXFLASHLib
         Private Sub MoveSlice(ByVal mo As Motion)
             If Not mo.Started Then
                 mo.Started = True
-                Array.Copy(M, mo.From, 4)
+                Array.Copy(machine, mo.From, 4)
                 If mo.Kind = MKind.Home Then
-                    mo.V = If(mo.Axis < 0, New Double() {0, 0, 0, 0}, CType(M.Clone(), Double()))
-                    If mo.Axis >= 0 AndAlso mo.Axis <= 3 Then mo.V(mo.Axis) = SensorTrip(mo.Axis)
+                    mo.Target = If(mo.Axis < 0, New Double() {0, 0, 0, 0}, CType(machine.Clone(), Double()))
+                    If mo.Axis >= 0 AndAlso mo.Axis <= 3 Then mo.Target(mo.Axis) = SensorTrip(mo.Axis)
                 ElseIf mo.Relative Then
                     For i As Integer = 0 To 3
-                        mo.V(i) += M(i)
+                        mo.Target(i) += machine(i)
                     Next
                 End If
-                Dim lin As Double = Math.Max(Math.Max(Math.Abs(mo.V(0) - M(0)), Math.Abs(mo.V(1) - M(1))), Math.Abs(mo.V(2) - M(2)))
-                Dim t As Double = lin / Math.Max(mo.Lin, 1) + Math.Abs(mo.V(3) - M(3)) / Math.Max(mo.Rot, 1)
-                mo.N = CInt(Math.Min(25, Math.Max(1, Math.Ceiling(t * 150 / Math.Max(feedOverride, 0.1)))))
+                Dim lin As Double = Math.Max(Math.Max(Math.Abs(mo.Target(0) - machine(0)), Math.Abs(mo.Target(1) - machine(1))), Math.Abs(mo.Target(2) - machine(2)))
+                Dim t As Double = lin / Math.Max(mo.Lin, 1) + Math.Abs(mo.Target(3) - machine(3)) / Math.Max(mo.Rot, 1)
+                mo.Ticks = CInt(Math.Min(25, Math.Max(1, Math.Ceiling(t * 150 / Math.Max(feedOverride, 0.1)))))
             End If
-            mo.K += 1
+            mo.TicksDone += 1
             For i As Integer = 0 To 3
-                M(i) = mo.From(i) + (mo.V(i) - mo.From(i)) * mo.K / mo.N
+                machine(i) = mo.From(i) + (mo.Target(i) - mo.From(i)) * mo.TicksDone / mo.Ticks
             Next
-            If mo.K < mo.N Then RaisePos() : Return
+            If mo.TicksDone < mo.Ticks Then RaisePos() : Return
             motions.Remove(mo)
             RaisePos()
             If mo.Kind = MKind.Home Then RaiseEvent HomingComplete(Me, EventArgs.Empty) Else Msg(731)
@@ -491,15 +491,15 @@ Namespace AxXFLASHLib
 
         Private Function SensorTrip(ByVal axis As Integer) As Double
             If axis = 2 Then Return SensorZ
-            If axis = 0 Then Return If(M(1) > -72.25, SensorXPin, SensorXH)
-            Return M(axis)
+            If axis = 0 Then Return If(machine(1) > -72.25, SensorXPin, SensorXH)
+            Return machine(axis)
         End Function
 
         Private Sub JogSlice(ByVal mo As Motion)
             Dim i As Integer = mo.Axis
-            M(i) += mo.Dir * mo.Lin / 60.0 * tmr.Interval / 1000.0
-            If i = 0 Then M(0) = Math.Min(Math.Max(M(0), 0), axSize(0))
-            If i = 1 OrElse i = 2 Then M(i) = Math.Min(Math.Max(M(i), -axSize(i)), 0)
+            machine(i) += mo.Dir * mo.Lin / 60.0 * tmr.Interval / 1000.0
+            If i = 0 Then machine(0) = Math.Min(Math.Max(machine(0), 0), axSize(0))
+            If i = 1 OrElse i = 2 Then machine(i) = Math.Min(Math.Max(machine(i), -axSize(i)), 0)
             RaisePos()
         End Sub
 
@@ -517,7 +517,7 @@ Namespace AxXFLASHLib
                 Dim p() As Double = ProgPos()
                 Dim mc As Integer = ApplyLine(prog(n - 1), p, mo.Abs, mo.Feed)
                 For i As Integer = 0 To 3
-                    M(i) = p(i) + O(i)
+                    machine(i) = p(i) + origin(i)
                 Next
                 ptr = n + 1
                 RaisePos()
