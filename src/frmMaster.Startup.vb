@@ -32,7 +32,7 @@ Partial Public Class frmMaster
         LoadRevoINIFile()
 
         'Load calibrations
-        LoADCalibrations()
+        LoadCalibrations()
         ' An empty serial means no calibration was loaded. The local backup is tried before the
         ' archived one, and a restored backup is saved again straight away.
         If String.IsNullOrEmpty(strSerialMill) = True Then
@@ -41,13 +41,13 @@ Partial Public Class frmMaster
                 If HasCalibrationsBackup() Then
                     MsgBox("Restoring calibration from local backup.")
                     LogWrite("Restoring calibration from local backup...", ELogMessageType.lmtInformation)
-                    LoADCalibrationsMain()
+                    LoadCalibrationsMain()
                     SaveCalibrations(True)
                     LogWrite("Restoring calibration from local backup complete", ELogMessageType.lmtInformation)
                 ElseIf ExtractCalibrationBackup() Then
                     MsgBox("Restoring calibration from archived backup.")
                     LogWrite("Restoring calibration from archived backup...", ELogMessageType.lmtInformation)
-                    LoADCalibrationsMain()
+                    LoadCalibrationsMain()
                     SaveCalibrations(True)
                     LogWrite("Restoring calibration from archived backup complete", ELogMessageType.lmtInformation)
                 Else
@@ -422,29 +422,29 @@ Partial Public Class frmMaster
         ' Lines outside 0 to 6 (tool sensor, user reset, motor off) keep "Unknown" in the
         ' messages.
         Dim strDirection As String = "Unknown"
-        Dim strOppation As String = "Unknown"
+        Dim strOpposite As String = "Unknown"
         Select Case e.lineTripped
             Case 0
                 strDirection = "X-"
-                strOppation = "X+"
+                strOpposite = "X+"
             Case 1
                 strDirection = "X+"
-                strOppation = "X-"
+                strOpposite = "X-"
             Case 2
                 strDirection = "Y+"
-                strOppation = "Y-"
+                strOpposite = "Y-"
             Case 3
                 strDirection = "Y-"
-                strOppation = "Y+"
+                strOpposite = "Y+"
             Case 4
                 strDirection = "Z-"
-                strOppation = "Z+"
+                strOpposite = "Z+"
             Case 5
                 strDirection = "Z+"
-                strOppation = "Z-"
+                strOpposite = "Z-"
             Case 6
                 strDirection = "A+"
-                strOppation = "A-"
+                strOpposite = "A-"
         End Select
 
         Select Case TaskNow
@@ -464,7 +464,7 @@ Partial Public Class frmMaster
             ' was, so a running task is not cancelled here.
             Case Else
                 MsgBox("The " & strDirection & " limit switch has been tripped." & vbCr & vbCr &
-                       "Please use the " & strOppation & " Jog control (in Continous mode) to move off the limit switch.", vbCritical, "Limit Switch Tripped")
+                       "Please use the " & strOpposite & " Jog control (in Continous mode) to move off the limit switch.", vbCritical, "Limit Switch Tripped")
                 LogWrite(strDirection & " limit switch tripped.", ELogMessageType.lmtError)
         End Select
     End Sub
