@@ -407,8 +407,8 @@ Partial Public Class frmMaster
 
         If e.lineTripped = 4 And TaskNow <> ETasks.Finished Then
             'Mill doors are open, turn everything off
-            Flash.SetOutput(1, 0)
-            Flash.SetOutput(2, 0)
+            Flash.SetOutput(EOutputs.O_SpindleOn, 0)
+            Flash.SetOutput(EOutputs.O_CoolantOn, 0)
 
             ' TaskNow is set to Home before Stop. If the controller then reports 501, that branch
             ' restarts homing through StartSeekHomeAgain instead of treating it as a user pause.
@@ -476,7 +476,7 @@ Partial Public Class frmMaster
 
         If e.line = 15 Then
             'We need to make up for those occaisional moments when the Spindle Tracker misses a change in input.
-            If intOutputLines(0) = 1 And intOutputLines(1) = 1 Then
+            If intOutputLines(EOutputs.O_SpindleSelect) = 1 And intOutputLines(EOutputs.O_SpindleOn) = 1 Then
                 'Vertical Spindle is on
                 If bolSpinV = False Then
                     'Vertical Spindle is receiving power but no Revo command, this is most like 'oscilating' spindle motors during a pump prime.
@@ -484,7 +484,7 @@ Partial Public Class frmMaster
                         ' In an endless run outside pump priming, an unrequested spindle-on is
                         ' switched off rather than adopted. bolSpinV stays False, so the picture
                         ' keeps showing off and the next pass repeats the check.
-                        Flash.SetOutput(1, 0) 'Turn the spindle back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_SpindleOn, 0) 'Turn the spindle back off again. This is not an approved state!
                     Else
                         'Vertical Spindle has been set but the spindle 'on' command was missed.
                         PicVSpindle.Image = My.Resources.VSpindleON
@@ -499,12 +499,12 @@ Partial Public Class frmMaster
                 End If
             End If
 
-            If intOutputLines(0) = 0 And intOutputLines(1) = 1 Then
+            If intOutputLines(EOutputs.O_SpindleSelect) = 0 And intOutputLines(EOutputs.O_SpindleOn) = 1 Then
                 'Horizontal Spindle is on
                 If bolSpinH = False Then
                     'Horizontal Spindle is receiving power but no Revo command, this is most like 'oscilating' spindle motors during a pump prime.
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
-                        Flash.SetOutput(1, 0) 'Turn the spindle back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_SpindleOn, 0) 'Turn the spindle back off again. This is not an approved state!
                     Else
                         'Horizontal Spindle has been set but the spindle 'on' command was missed.
                         PicHSpindle.Image = My.Resources.HSpindleON
@@ -520,13 +520,13 @@ Partial Public Class frmMaster
             End If
 
             'Vertical Coolant
-            If intOutputLines(2) = 1 And intOutputLines(7) = 0 Then
+            If intOutputLines(EOutputs.O_CoolantOn) = 1 And intOutputLines(EOutputs.O_CoolantSelect) = 0 Then
                 'Spindle is on
                 If bolCoolV = False Then
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
                         ' Switching off output 2 cuts coolant to both heads, not only the one that
                         ' was found on.
-                        Flash.SetOutput(2, 0) 'Turn the coolant back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_CoolantOn, 0) 'Turn the coolant back off again. This is not an approved state!
                     Else
                         'Someone set the spindle but REvo missed the return to that change
                         PicVCoolant.Image = My.Resources.CoolantON
@@ -542,11 +542,11 @@ Partial Public Class frmMaster
             End If
 
             'Horizontal Coolant
-            If intOutputLines(2) = 1 And intOutputLines(7) = 1 Then
+            If intOutputLines(EOutputs.O_CoolantOn) = 1 And intOutputLines(EOutputs.O_CoolantSelect) = 1 Then
                 'Spindle is on
                 If bolCoolH = False Then
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
-                        Flash.SetOutput(2, 0) 'Turn the coolant back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_CoolantOn, 0) 'Turn the coolant back off again. This is not an approved state!
                     Else
                         'Horizontal Spindle has been set but the spindle 'on' command was missed.
                         PicHCoolant.Image = My.Resources.CoolantON
