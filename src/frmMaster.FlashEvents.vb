@@ -392,8 +392,8 @@ Partial Public Class frmMaster
         bolEndless = True
         UpdateJobParts()
         ' Endless mode turns outputs 1 and 2 off. Leaving it calls CheckOutputs to set them again.
-        Flash.SetOutput(1, 0)
-        Flash.SetOutput(2, 0)
+        Flash.SetOutput(EOutputs.O_SpindleOn, 0)
+        Flash.SetOutput(EOutputs.O_CoolantOn, 0)
     End Sub
 
     Public Sub UpdateJobParts()

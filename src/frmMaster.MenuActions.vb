@@ -104,24 +104,24 @@ Partial Public Class frmMaster
     Private Sub PicVSpindle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicVSpindle.Click
         If TaskNow = ETasks.Finished Then
             If bolSpinV Then
-                Flash.SetOutput(1S, 0S)
+                Flash.SetOutput(EOutputs.O_SpindleOn, 0S)
             Else
                 ' Output 0 is written, then there is a one-second Wait before output 1 is switched
                 ' on.
-                Flash.SetOutput(0S, 1S)
+                Flash.SetOutput(EOutputs.O_SpindleSelect, 1S)
                 Wait(1.0)
-                Flash.SetOutput(1S, 1S)
+                Flash.SetOutput(EOutputs.O_SpindleOn, 1S)
             End If
         End If
     End Sub
     Private Sub PicHSpindle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicHSpindle.Click
         If TaskNow = ETasks.Finished Then
             If bolSpinH Then
-                Flash.SetOutput(1S, 0S)
+                Flash.SetOutput(EOutputs.O_SpindleOn, 0S)
             Else
-                Flash.SetOutput(0S, 0S)
+                Flash.SetOutput(EOutputs.O_SpindleSelect, 0S)
                 Wait(1.0)
-                Flash.SetOutput(1S, 1S)
+                Flash.SetOutput(EOutputs.O_SpindleOn, 1S)
             End If
         End If
     End Sub
@@ -132,22 +132,22 @@ Partial Public Class frmMaster
     Private Sub PicVCoolant_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicVCoolant.Click
         If TaskNow = ETasks.Finished Then
             If bolCoolV Then
-                Flash.SetOutput(2S, 0S)
+                Flash.SetOutput(EOutputs.O_CoolantOn, 0S)
             Else
-                Flash.SetOutput(7S, 0S)
+                Flash.SetOutput(EOutputs.O_CoolantSelect, 0S)
                 Wait(1.0)
-                Flash.SetOutput(2S, 1S)
+                Flash.SetOutput(EOutputs.O_CoolantOn, 1S)
             End If
         End If
     End Sub
     Private Sub PicHCoolant_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicHCoolant.Click
         If TaskNow = ETasks.Finished Then
             If bolCoolH Then
-                Flash.SetOutput(2S, 0S)
+                Flash.SetOutput(EOutputs.O_CoolantOn, 0S)
             Else
-                Flash.SetOutput(7S, 1S)
+                Flash.SetOutput(EOutputs.O_CoolantSelect, 1S)
                 Wait(1.0)
-                Flash.SetOutput(2S, 1S)
+                Flash.SetOutput(EOutputs.O_CoolantOn, 1S)
             End If
         End If
     End Sub
