@@ -30,26 +30,24 @@ Partial Public Class frmMaster
     Private Sub Flash_Progress(ByVal sender As Object, ByVal e As AxXFLASHLib._DXFlashEvents_ProgressEvent) Handles Flash.Progress
         Dim intPercentComplete As Integer
         Dim timeRemain As Double
-        Dim timeRemainNow As Double
-        Dim timeRemainTotal As Double
+        Dim timeElapsed As Double
 
         If e.pType = 0 Then
             currentTimeTotal = e.totalTime * 1.3
-            timeRemainTotal = currentTimeTotal
-            lblTimeTotal.Text = TimeAsString(TimeSpan.FromSeconds(timeRemainTotal))
+            lblTimeTotal.Text = TimeAsString(TimeSpan.FromSeconds(currentTimeTotal))
         ElseIf e.pType = 1 Then
-            timeRemainNow = e.totalTime * 1.3
+            timeElapsed = e.totalTime * 1.3
             ' The type 1 value is time already run, not time left, so remaining time is the total
             ' minus it, floored at 0.
-            timeRemain = currentTimeTotal - timeRemainNow
+            timeRemain = currentTimeTotal - timeElapsed
             If timeRemain < 0 Then timeRemain = 0
             lblTimeRemaining.Text = TimeAsString(TimeSpan.FromSeconds(timeRemain))
             lblTimeNow.Text = DateTime.Now.ToLongTimeString
             lblTimeFinish.Text = DateTime.Now.Add(TimeSpan.FromSeconds(timeRemain)).ToLongTimeString
-            If timeRemainNow > 0 Then
+            If timeElapsed > 0 Then
 
                 ' CInt rounds to the nearest percent, and the result is then clamped to 0 to 100.
-                intPercentComplete = CInt(timeRemainNow / currentTimeTotal * 100)
+                intPercentComplete = CInt(timeElapsed / currentTimeTotal * 100)
                 intPercentComplete = System.Math.Max(intPercentComplete, 0)
                 intPercentComplete = System.Math.Min(intPercentComplete, 100)
                 lblPercentComplete.Text = intPercentComplete.ToString + "%"
@@ -477,8 +475,7 @@ Partial Public Class frmMaster
         Dim Length As Integer = Len(txtInstructionsText.Text)
         ' With empty text, the length is raised to 1 so the first tick shows one character.
         If Length = 0 Then Length = 1
-        Dim ExtralText As Integer = Len(strt)
-        If Length < ExtralText Then
+        If Length < Len(strt) Then
             tmrText.Interval = 25
             ' During typing, the ChrW(1) cursor shows for 8 ticks out of every 16.
             If intFlash < 8 Then
