@@ -225,8 +225,8 @@ Partial Public Class frmMaster
     ''' A mode of 0 disables all directions, 1 enables only X (left and right), and 2 enables all
     ''' eight. Any other value keeps the current enables but still redraws the buttons.
     ''' </summary>
-    Public Sub SetJogEnable(ByVal intw As Integer)
-        Select Case intw
+    Public Sub SetJogEnable(ByVal intMode As Integer)
+        Select Case intMode
             Case Is = 0
                 arrJogE(0) = False
                 arrJogE(1) = False
