@@ -8,7 +8,7 @@ Partial Class frmMaster
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMaster))
-        Me.trmSeconds = New System.Windows.Forms.Timer(Me.components)
+        Me.tmrSeconds = New System.Windows.Forms.Timer(Me.components)
         Me.tmrTime = New System.Windows.Forms.Timer(Me.components)
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -214,10 +214,10 @@ Partial Class frmMaster
         Me.pnlContent.SuspendLayout()
         Me.SuspendLayout()
         '
-        'trmSeconds
+        'tmrSeconds
         '
-        Me.trmSeconds.Enabled = True
-        Me.trmSeconds.Interval = 1000
+        Me.tmrSeconds.Enabled = True
+        Me.tmrSeconds.Interval = 1000
         '
         'tmrTime
         '

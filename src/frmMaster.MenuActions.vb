@@ -192,7 +192,7 @@ Partial Public Class frmMaster
     ''' <summary>
     ''' Each tick counts as one second of milling.
     ''' </summary>
-    Private Sub trmSeconds_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trmSeconds.Tick
+    Private Sub tmrSeconds_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSeconds.Tick
         UpdateCutterTimes()
         ' For a Date, Nothing is the default value, so this is true only once OnlineTime has been
         ' set.

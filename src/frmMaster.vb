@@ -22,7 +22,7 @@ Partial Class frmMaster
     ''' directly. Ticks missed while that thread is busy are not made up, so counting ticks as
     ''' seconds falls behind real time.
     ''' </summary>
-    Friend WithEvents trmSeconds As System.Windows.Forms.Timer
+    Friend WithEvents tmrSeconds As System.Windows.Forms.Timer
     Friend WithEvents lblStatusConnectionTime As System.Windows.Forms.Label
     Friend WithEvents lblStatusTotalTime As System.Windows.Forms.Label
     Friend WithEvents lblStatusConnection As System.Windows.Forms.Label
