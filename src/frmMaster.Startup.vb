@@ -32,7 +32,7 @@ Partial Public Class frmMaster
         LoadRevoINIFile()
 
         'Load calibrations
-        LoADCalibrations()
+        LoadCalibrations()
         ' An empty serial means no calibration was loaded. The local backup is tried before the
         ' archived one, and a restored backup is saved again straight away.
         If String.IsNullOrEmpty(strSerialMill) = True Then
@@ -41,13 +41,13 @@ Partial Public Class frmMaster
                 If HasCalibrationsBackup() Then
                     MsgBox("Restoring calibration from local backup.")
                     LogWrite("Restoring calibration from local backup...", ELogMessageType.lmtInformation)
-                    LoADCalibrationsMain()
+                    LoadCalibrationsMain()
                     SaveCalibrations(True)
                     LogWrite("Restoring calibration from local backup complete", ELogMessageType.lmtInformation)
                 ElseIf ExtractCalibrationBackup() Then
                     MsgBox("Restoring calibration from archived backup.")
                     LogWrite("Restoring calibration from archived backup...", ELogMessageType.lmtInformation)
-                    LoADCalibrationsMain()
+                    LoadCalibrationsMain()
                     SaveCalibrations(True)
                     LogWrite("Restoring calibration from archived backup complete", ELogMessageType.lmtInformation)
                 Else
@@ -407,8 +407,8 @@ Partial Public Class frmMaster
 
         If e.lineTripped = 4 And TaskNow <> ETasks.Finished Then
             'Mill doors are open, turn everything off
-            Flash.SetOutput(1, 0)
-            Flash.SetOutput(2, 0)
+            Flash.SetOutput(EOutputs.O_SpindleOn, 0)
+            Flash.SetOutput(EOutputs.O_CoolantOn, 0)
 
             ' TaskNow is set to Home before Stop. If the controller then reports 501, that branch
             ' restarts homing through StartSeekHomeAgain instead of treating it as a user pause.
@@ -422,29 +422,29 @@ Partial Public Class frmMaster
         ' Lines outside 0 to 6 (tool sensor, user reset, motor off) keep "Unknown" in the
         ' messages.
         Dim strDirection As String = "Unknown"
-        Dim strOppation As String = "Unknown"
+        Dim strOpposite As String = "Unknown"
         Select Case e.lineTripped
             Case 0
                 strDirection = "X-"
-                strOppation = "X+"
+                strOpposite = "X+"
             Case 1
                 strDirection = "X+"
-                strOppation = "X-"
+                strOpposite = "X-"
             Case 2
                 strDirection = "Y+"
-                strOppation = "Y-"
+                strOpposite = "Y-"
             Case 3
                 strDirection = "Y-"
-                strOppation = "Y+"
+                strOpposite = "Y+"
             Case 4
                 strDirection = "Z-"
-                strOppation = "Z+"
+                strOpposite = "Z+"
             Case 5
                 strDirection = "Z+"
-                strOppation = "Z-"
+                strOpposite = "Z-"
             Case 6
                 strDirection = "A+"
-                strOppation = "A-"
+                strOpposite = "A-"
         End Select
 
         Select Case TaskNow
@@ -464,7 +464,7 @@ Partial Public Class frmMaster
             ' was, so a running task is not cancelled here.
             Case Else
                 MsgBox("The " & strDirection & " limit switch has been tripped." & vbCr & vbCr &
-                       "Please use the " & strOppation & " Jog control (in Continous mode) to move off the limit switch.", vbCritical, "Limit Switch Tripped")
+                       "Please use the " & strOpposite & " Jog control (in Continous mode) to move off the limit switch.", vbCritical, "Limit Switch Tripped")
                 LogWrite(strDirection & " limit switch tripped.", ELogMessageType.lmtError)
         End Select
     End Sub
@@ -476,7 +476,7 @@ Partial Public Class frmMaster
 
         If e.line = 15 Then
             'We need to make up for those occaisional moments when the Spindle Tracker misses a change in input.
-            If intOutputLines(0) = 1 And intOutputLines(1) = 1 Then
+            If intOutputLines(EOutputs.O_SpindleSelect) = 1 And intOutputLines(EOutputs.O_SpindleOn) = 1 Then
                 'Vertical Spindle is on
                 If bolSpinV = False Then
                     'Vertical Spindle is receiving power but no Revo command, this is most like 'oscilating' spindle motors during a pump prime.
@@ -484,7 +484,7 @@ Partial Public Class frmMaster
                         ' In an endless run outside pump priming, an unrequested spindle-on is
                         ' switched off rather than adopted. bolSpinV stays False, so the picture
                         ' keeps showing off and the next pass repeats the check.
-                        Flash.SetOutput(1, 0) 'Turn the spindle back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_SpindleOn, 0) 'Turn the spindle back off again. This is not an approved state!
                     Else
                         'Vertical Spindle has been set but the spindle 'on' command was missed.
                         PicVSpindle.Image = My.Resources.VSpindleON
@@ -499,12 +499,12 @@ Partial Public Class frmMaster
                 End If
             End If
 
-            If intOutputLines(0) = 0 And intOutputLines(1) = 1 Then
+            If intOutputLines(EOutputs.O_SpindleSelect) = 0 And intOutputLines(EOutputs.O_SpindleOn) = 1 Then
                 'Horizontal Spindle is on
                 If bolSpinH = False Then
                     'Horizontal Spindle is receiving power but no Revo command, this is most like 'oscilating' spindle motors during a pump prime.
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
-                        Flash.SetOutput(1, 0) 'Turn the spindle back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_SpindleOn, 0) 'Turn the spindle back off again. This is not an approved state!
                     Else
                         'Horizontal Spindle has been set but the spindle 'on' command was missed.
                         PicHSpindle.Image = My.Resources.HSpindleON
@@ -520,13 +520,13 @@ Partial Public Class frmMaster
             End If
 
             'Vertical Coolant
-            If intOutputLines(2) = 1 And intOutputLines(7) = 0 Then
+            If intOutputLines(EOutputs.O_CoolantOn) = 1 And intOutputLines(EOutputs.O_CoolantSelect) = 0 Then
                 'Spindle is on
                 If bolCoolV = False Then
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
                         ' Switching off output 2 cuts coolant to both heads, not only the one that
                         ' was found on.
-                        Flash.SetOutput(2, 0) 'Turn the coolant back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_CoolantOn, 0) 'Turn the coolant back off again. This is not an approved state!
                     Else
                         'Someone set the spindle but REvo missed the return to that change
                         PicVCoolant.Image = My.Resources.CoolantON
@@ -542,11 +542,11 @@ Partial Public Class frmMaster
             End If
 
             'Horizontal Coolant
-            If intOutputLines(2) = 1 And intOutputLines(7) = 1 Then
+            If intOutputLines(EOutputs.O_CoolantOn) = 1 And intOutputLines(EOutputs.O_CoolantSelect) = 1 Then
                 'Spindle is on
                 If bolCoolH = False Then
                     If bolEndless And RPM(RPMNow).screen <> EInstructionScreen.PumpPriming Then
-                        Flash.SetOutput(2, 0) 'Turn the coolant back off again. This is not an approved state!
+                        Flash.SetOutput(EOutputs.O_CoolantOn, 0) 'Turn the coolant back off again. This is not an approved state!
                     Else
                         'Horizontal Spindle has been set but the spindle 'on' command was missed.
                         PicHCoolant.Image = My.Resources.CoolantON
