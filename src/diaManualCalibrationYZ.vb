@@ -1,6 +1,6 @@
 Public Class diaManualCalibrationYZ
 
-    Private Sub diaYZManualCalibration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub diaManualCalibrationYZ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Display current values
         Me.txtVSpindleYCal.Text = MainCenter1Cal.Y
         Me.txtVSpindleZCal.Text = MainCenter1Cal.Z
@@ -12,7 +12,7 @@ Public Class diaManualCalibrationYZ
         'Logging
         LogWrite("Manual calibration (Y & Z) opened", modLogging.ELogMessageType.lmtInformation)
     End Sub
-    Private Sub diaYZManualCalibration_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub diaManualCalibrationYZ_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         'Logging
         LogWrite("Manual calibration (Y & Z) closed", modLogging.ELogMessageType.lmtInformation)
     End Sub

@@ -7,7 +7,7 @@ Partial Class frmMaster
     Friend WithEvents pnlWax As System.Windows.Forms.Panel
     Friend WithEvents pnlFixture As System.Windows.Forms.Panel
     Friend WithEvents picFixture As System.Windows.Forms.PictureBox
-    Friend WithEvents ldlFeedRate As System.Windows.Forms.Label
+    Friend WithEvents lblFeedRate As System.Windows.Forms.Label
     Friend WithEvents picWax As System.Windows.Forms.PictureBox
     Friend WithEvents scrollDuration As Matrix_Mill_3._0.usrRound
     Friend WithEvents scrollFeedrate As Matrix_Mill_3._0.usrRound

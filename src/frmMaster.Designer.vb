@@ -53,7 +53,7 @@ Partial Class frmMaster
         Me.PreferencesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.pnlFeedrate = New System.Windows.Forms.Panel()
         Me.scrollFeedrate = New usrRound()
-        Me.ldlFeedRate = New System.Windows.Forms.Label()
+        Me.lblFeedRate = New System.Windows.Forms.Label()
         Me.pnlPosition = New System.Windows.Forms.Panel()
         Me.picPosition = New System.Windows.Forms.PictureBox()
         Me.lblJogPositionX = New System.Windows.Forms.Label()
@@ -477,7 +477,7 @@ Partial Class frmMaster
         Me.pnlFeedrate.BackColor = System.Drawing.Color.Transparent
         Me.pnlFeedrate.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.pnlFeedrate.Controls.Add(Me.scrollFeedrate)
-        Me.pnlFeedrate.Controls.Add(Me.ldlFeedRate)
+        Me.pnlFeedrate.Controls.Add(Me.lblFeedRate)
         Me.pnlFeedrate.Location = New System.Drawing.Point(592, 536)
         Me.pnlFeedrate.Name = "pnlFeedrate"
         Me.pnlFeedrate.Size = New System.Drawing.Size(117, 165)
@@ -500,17 +500,17 @@ Partial Class frmMaster
         Me.scrollFeedrate.TabIndex = 87
         Me.scrollFeedrate.Value = 50
         '
-        'ldlFeedRate
+        'lblFeedRate
         '
-        Me.ldlFeedRate.BackColor = System.Drawing.Color.Transparent
-        Me.ldlFeedRate.Font = New System.Drawing.Font("Verdana", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ldlFeedRate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(223, Byte), Integer))
-        Me.ldlFeedRate.Location = New System.Drawing.Point(0, 133)
-        Me.ldlFeedRate.Name = "ldlFeedRate"
-        Me.ldlFeedRate.Size = New System.Drawing.Size(118, 32)
-        Me.ldlFeedRate.TabIndex = 84
-        Me.ldlFeedRate.Text = "100%"
-        Me.ldlFeedRate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblFeedRate.BackColor = System.Drawing.Color.Transparent
+        Me.lblFeedRate.Font = New System.Drawing.Font("Verdana", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFeedRate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(223, Byte), Integer))
+        Me.lblFeedRate.Location = New System.Drawing.Point(0, 133)
+        Me.lblFeedRate.Name = "lblFeedRate"
+        Me.lblFeedRate.Size = New System.Drawing.Size(118, 32)
+        Me.lblFeedRate.TabIndex = 84
+        Me.lblFeedRate.Text = "100%"
+        Me.lblFeedRate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'pnlPosition
         '

@@ -175,7 +175,7 @@ Partial Public Class frmMaster
             ' = 7, then 7 * 5 + 50 = 85 %, and mp = 0 gives 50 %.
             intFeedRateNew = (Int(mp / 5.0) * 5) + 50
 
-            ldlFeedRate.Text = intFeedRateNew & "%"
+            lblFeedRate.Text = intFeedRateNew & "%"
 
             ' The label always shows the new value, but the override is sent only when it changes.
             ' intFeedRate starts at 0, so the first release at mp >= 0 is always sent.

@@ -338,7 +338,7 @@ Public Class ControllerTests
                    For Each v In {(37, "85%", 0.85), (50, "100%", 1.0)}
                        f.scrollFeedrate.Value = v.Item1
                        Raise(f.scrollFeedrate.picBackground, "OnMouseUp")
-                       Assert.Equal(v.Item2, f.ldlFeedRate.Text)
+                       Assert.Equal(v.Item2, f.lblFeedRate.Text)
                        Assert.Equal(v.Item3, Mill.Flash.feedOverride, 6)
                    Next
                End Sub)
