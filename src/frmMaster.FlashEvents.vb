@@ -470,18 +470,18 @@ Partial Public Class frmMaster
     Private Sub tmrText_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrText.Tick
 
         ' Text is revealed one character per 25 ms tick. The current length includes the trailing
-        ' cursor character, so taking Left(strt, Length) adds one more character each tick.
-        ' Example: "Ab" plus cursor has length 3, so the next tick shows three characters of strt.
+        ' cursor character, so taking Left(strInstructionsText, Length) adds one more character each tick.
+        ' Example: "Ab" plus cursor has length 3, so the next tick shows three characters of strInstructionsText.
         Dim Length As Integer = Len(txtInstructionsText.Text)
         ' With empty text, the length is raised to 1 so the first tick shows one character.
         If Length = 0 Then Length = 1
-        If Length < Len(strt) Then
+        If Length < Len(strInstructionsText) Then
             tmrText.Interval = 25
             ' During typing, the ChrW(1) cursor shows for 8 ticks out of every 16.
             If intFlash < 8 Then
-                txtInstructionsText.Text = VB.Left(strt, Length) & ChrW(1)
+                txtInstructionsText.Text = VB.Left(strInstructionsText, Length) & ChrW(1)
             Else
-                txtInstructionsText.Text = VB.Left(strt, Length) & " "
+                txtInstructionsText.Text = VB.Left(strInstructionsText, Length) & " "
             End If
             intFlash += 1
             If intFlash = 16 Then intFlash = 0
@@ -491,11 +491,11 @@ Partial Public Class frmMaster
             If intFlash > 0 Then
                 intFlash = 0
                 tmrText.Interval = 200
-                txtInstructionsText.Text = strt & " " & ChrW(1)
+                txtInstructionsText.Text = strInstructionsText & " " & ChrW(1)
             Else
                 intFlash = 1
                 tmrText.Interval = 200
-                txtInstructionsText.Text = strt & " "
+                txtInstructionsText.Text = strInstructionsText & " "
             End If
         End If
     End Sub

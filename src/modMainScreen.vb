@@ -13,7 +13,7 @@ Friend Module modMainScreen
     ''' <summary>
     ''' Text for the current page. It is cleared by every SetPage.
     ''' </summary>
-    Public strt As String
+    Public strInstructionsText As String
     Public bolEndless As Boolean = False     'Used for calibration jobs only
     ''' <summary>
     ''' The picture on the action button. Move, Set and Start make MainOK_Click check the doors
@@ -249,22 +249,22 @@ NoFile:
         Else
             bolMoving = False
         End If
-        strt = String.Empty                                     'Set answer textbox to blank
+        strInstructionsText = String.Empty                                     'Set answer textbox to blank
         frmMaster.txtInstructionsText.Text = String.Empty           'Set instructions textbox to blank
-        ' tmrText is switched off while strt is rebuilt and switched on again at the end of this
-        ' Sub, so it only runs once strt holds the new page's text.
+        ' tmrText is switched off while strInstructionsText is rebuilt and switched on again at the end of this
+        ' Sub, so it only runs once strInstructionsText holds the new page's text.
         frmMaster.tmrText.Enabled = False
         frmMaster.UpdateJobParts()
         Select Case RPM(RPMNow).screen
             Case EInstructionScreen.GoOnline
-                strt = "Click Start to take the mill online."
+                strInstructionsText = "Click Start to take the mill online."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("Blank.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonStart, False)
             Case EInstructionScreen.LoadRVOC
-                strt = "Load a RVOC file."
+                strInstructionsText = "Load a RVOC file."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("Blank.bmp")
@@ -279,7 +279,7 @@ NoFile:
                     SetPage(EPageAction.ButtonBack)
                 Else
                     'Show the text
-                    strt = "Loading job " & RPM(RPMNow).args(0) & " of " & UBound(jobs) & ".  Please wait."
+                    strInstructionsText = "Loading job " & RPM(RPMNow).args(0) & " of " & UBound(jobs) & ".  Please wait."
                     'Do the loading
                     LoadGCode(RPM(RPMNow).args(0))
                     'Show the buttons
@@ -291,7 +291,7 @@ NoFile:
                 ' from here.
                 If bolEndless = False Then
                     'Show the text
-                    strt = "Job is complete."
+                    strInstructionsText = "Job is complete."
                     'Show the picture
                     SetLeftImage("Blank.bmp")
                     SetRightImage(jobs(intCurrentJob).strPreviewFilename, False)
@@ -313,23 +313,23 @@ NoFile:
                         SetPage(EPageAction.ButtonBack)                             'Go back
                     Else
                         'Show the text
-                        strt = "Click Move to seek home position.  "
+                        strInstructionsText = "Click Move to seek home position.  "
                         'Show the buttons
                         SetButtons(EButtonType.ButtonMove, False)
                     End If
                 End If
             Case EInstructionScreen.StartSeekHomeAfterPause
                 'Show the buttons
-                strt = "Seek Home Paused.  Click Start to resume.  WARNING: Keep your hands clear of the mill."
+                strInstructionsText = "Seek Home Paused.  Click Start to resume.  WARNING: Keep your hands clear of the mill."
                 SetButtons(EButtonType.ButtonStart, False)
             Case EInstructionScreen.SeekingHome
                 'Show the text
-                strt = "Mill is seeking home position."
+                strInstructionsText = "Mill is seeking home position."
                 'Show the buttons
                 SetButtons(EButtonType.ButtonEStop, False)
             Case EInstructionScreen.RestartSeek
                 'Show the text
-                strt = "The doors were opened while the mill was in motion.  " & _
+                strInstructionsText = "The doors were opened while the mill was in motion.  " & _
                     "The mill must now be homed.  Click Move to home the mill."
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, False)
@@ -344,25 +344,25 @@ NoFile:
                 If RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckH Or RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckV Then
                     ' The minimum wax length is only shown for the chuck fixtures.
                     dblMinWaxLength = GetMinWaxLength()
-                    strt = "The toolpath width is " & jobs(intCurrentJob).dblToolPathWidth & "mm." & vbCrLf & vbCrLf & _
+                    strInstructionsText = "The toolpath width is " & jobs(intCurrentJob).dblToolPathWidth & "mm." & vbCrLf & vbCrLf & _
                         "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax " & _
                         "(at least " & dblMinWaxLength & "mm long) for model " & _
                          strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                 ElseIf (RPM(RPMNow).args(0) = EFixtureJob.CenterHubH Or RPM(RPMNow).args(0) = EFixtureJob.CenterHubV) And strSerialCenterHub <> String.Empty Then
-                    strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                    strInstructionsText = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = EFixtureJob.DualThreeSidedV Then
                     If CInt(RPM(RPMNow).args(1)) = 0 Then
                         'Load fixture in both additional positions
-                        strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into each position of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into each position of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     ElseIf CInt(RPM(RPMNow).args(1)) = 1 Then
                         'Load fixture in current position (black)
-                        strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     Else
                         'Load fixture in alternate position (silver)
-                        strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     End If
                 Else
-                    strt = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                    strInstructionsText = "Load a " & jobs(RPM(RPMNow).args(3)).strWaxName & " wax for model " & strFile & " into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                 End If
                 ' Picture names are built from parts. For example, arrFixtureMap value 3 and
                 ' strWaxType "R" give "AxisFixture3WaxR.bmp". Any name with no file under Images
@@ -401,24 +401,24 @@ NoFile:
                     ' is taken from it and loaded into the fixture named by args(0).
                     If CInt(RPM(RPMNow).args(1)) = 0 Then
                         'Remove wax in both additional positions and load fixture in first position (silver)
-                        strt = "Remove wax for model " & strFile & " from position 1 (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Next, remove wax from position 2 (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position 1 (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Next, remove wax from position 2 (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                     ElseIf CInt(RPM(RPMNow).args(1)) = 1 Then
                         'Remove wax from current position (black)
-                        strt = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                     Else
                         'Remove wax from alternate position (silver)
-                        strt = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                     End If
                 Else
                     If CInt(RPM(RPMNow).args(1)) = 0 Then
                         'Remove wax in both additional positions and load fixture in first position (silver)
-                        strt = "Remove wax for model " & strFile & " from position 1 (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Next, remove wax from position 2 (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position 1 (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Next, remove wax from position 2 (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     ElseIf CInt(RPM(RPMNow).args(1)) = 1 Then
                         'Remove wax from current position (black)
-                        strt = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     Else
                         'Remove wax from alternate position (silver)
-                        strt = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax for model " & strFile & " from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(7) & " and load into " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     End If
                 End If
                 ' When args(1) is 0, both split-ring positions are shown. Otherwise split models
@@ -442,7 +442,7 @@ NoFile:
                 SetButtons(EButtonType.ButtonConfirm, False)
             Case EInstructionScreen.RemoveAllFixtures
                 'Show the text
-                strt = "Remove all fixtures from the mill.  Click Confirm to continue."
+                strInstructionsText = "Remove all fixtures from the mill.  Click Confirm to continue."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("Axis.bmp")
@@ -451,9 +451,9 @@ NoFile:
             Case EInstructionScreen.RemoveFixture
                 'Show the text
                 If ((RPM(RPMNow).args(0) = EFixtureJob.CenterHubH) Or (RPM(RPMNow).args(0) = EFixtureJob.CenterHubV)) And strSerialCenterHub <> String.Empty Then
-                    strt = "Remove " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & " from the mill.  Click Confirm to continue."
+                    strInstructionsText = "Remove " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & " from the mill.  Click Confirm to continue."
                 Else
-                    strt = "Remove " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " from the mill.  Click Confirm to continue."
+                    strInstructionsText = "Remove " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " from the mill.  Click Confirm to continue."
                 End If
                 'Show the picture
                 If ((RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckH) Or (RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckV) Or _
@@ -486,9 +486,9 @@ NoFile:
             Case EInstructionScreen.AttachFixture
                 'Show the text
                 If ((RPM(RPMNow).args(0) = EFixtureJob.CenterHubH) Or (RPM(RPMNow).args(0) = EFixtureJob.CenterHubV)) And strSerialCenterHub <> String.Empty Then
-                    strt = "Attach " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & " to the mill.  Click Confirm to continue."
+                    strInstructionsText = "Attach " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & " to the mill.  Click Confirm to continue."
                 Else
-                    strt = "Attach " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " to the mill.  Click Confirm to continue."
+                    strInstructionsText = "Attach " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " to the mill.  Click Confirm to continue."
                 End If
                 'Show the picture
                 If ((RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckH) Or (RPM(RPMNow).args(0) = EFixtureJob.ThreeJawChuckV) Or _
@@ -515,7 +515,7 @@ NoFile:
                 SetButtons(EButtonType.ButtonConfirm, False)
             Case EInstructionScreen.CheckCoolant
                 'Show the text
-                strt = "Check coolant levels."
+                strInstructionsText = "Check coolant levels."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("CoolantReservoir.bmp")
@@ -523,7 +523,7 @@ NoFile:
                 SetButtons(EButtonType.ButtonConfirm, False)
             Case EInstructionScreen.JobIsReadyToStartWarning
                 'Show the text
-                strt = "Job is now ready to start.  Click Start.  WARNING: Keep your hands clear of the mill."
+                strInstructionsText = "Job is now ready to start.  Click Start.  WARNING: Keep your hands clear of the mill."
                 'Show the picture
                 If (RPM(RPMNow).args(0) = EFixtureJob.CenterHubH) Or (RPM(RPMNow).args(0) = EFixtureJob.CenterHubV) Then
                     If jobs(intCurrentJob).bolSplitModel = True Then
@@ -585,7 +585,7 @@ NoFile:
                 SetPage(EPageAction.ActionComplete)
             Case EInstructionScreen.StartJobAfterPause
                 'Show the buttons
-                strt = "Job Paused.  Click Start to resume.  WARNING: Keep your hands clear of the mill."
+                strInstructionsText = "Job Paused.  Click Start to resume.  WARNING: Keep your hands clear of the mill."
                 SetButtons(EButtonType.ButtonStart, False)
             Case EInstructionScreen.MillMoving
                 If myAction = EPageAction.ButtonNext Then                           'Don't jog again
@@ -595,7 +595,7 @@ NoFile:
                         SetPage(EPageAction.ButtonBack)                             'Go back
                     Else
                         'Show the text
-                        strt = "Mill is moving to position."
+                        strInstructionsText = "Mill is moving to position."
                         'Show the buttons
                         SetButtons(EButtonType.ButtonEStop, False)
                     End If
@@ -608,7 +608,7 @@ NoFile:
                         SetPage(EPageAction.ButtonBack)                             'Go back
                     Else
                         'Show the text
-                        strt = "Priming coolant pumps."
+                        strInstructionsText = "Priming coolant pumps."
                         'Show the buttons
                         SetButtons(EButtonType.ButtonEStop, False)
                         ' tmrText is enabled before PumpPrime rather than at the end, so it is
@@ -621,7 +621,7 @@ NoFile:
                 End If
             Case EInstructionScreen.JobRunning
                 'Show the text
-                strt = "Job " & RPM(RPMNow).args(0) & " of " & UBound(jobs) & " is running."
+                strInstructionsText = "Job " & RPM(RPMNow).args(0) & " of " & UBound(jobs) & " is running."
                 'Show the buttons
                 SetButtons(EButtonType.ButtonEStop, False)
                 ' StartMillingGCode is called every time this page is shown.
@@ -629,9 +629,9 @@ NoFile:
             Case EInstructionScreen.RemoveWaxFromHub
                 'Show the text
                 If strSerialCenterHub <> String.Empty Then
-                    strt = "Remove wax part from " & arrFixtureNameMap(6) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                    strInstructionsText = "Remove wax part from " & arrFixtureNameMap(6) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                 Else
-                    strt = "Remove wax part from " & arrFixtureNameMap(6) & ".  Click Confirm to continue."
+                    strInstructionsText = "Remove wax part from " & arrFixtureNameMap(6) & ".  Click Confirm to continue."
                 End If
                 If jobs(intCurrentJob).bolSplitModel = True Then
                     SetLeftImage("WaxSplitRingOnly.bmp")
@@ -645,20 +645,20 @@ NoFile:
             Case EInstructionScreen.RemoveWaxCutoutParts
                 'Show the text
                 If ((RPM(RPMNow).args(0) = EFixtureJob.CenterHubH) Or (RPM(RPMNow).args(0) = EFixtureJob.CenterHubV)) And strSerialCenterHub <> String.Empty Then
-                    strt = "Remove wax cutout part from " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
+                    strInstructionsText = "Remove wax cutout part from " & arrFixtureNameMap(RPM(RPMNow).args(0)) & " number " & strSerialCenterHub & ".  Click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = EFixtureJob.DualThreeSidedV Then
                     If CInt(RPM(RPMNow).args(1)) = 0 Then
                         'Remove wax cutout parts from both additional positions
-                        strt = "Remove wax cutout parts from each position of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax cutout parts from each position of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     ElseIf CInt(RPM(RPMNow).args(1)) = 1 Then
                         'Remove wax cutout part from current position (black)
-                        strt = "Remove wax cutout part from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax cutout part from position " & CInt(RPM(RPMNow).args(1)) & " (black) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     Else
                         'Remove wax cutout part from alternate position (silver)
-                        strt = "Remove wax cutout part from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                        strInstructionsText = "Remove wax cutout part from position " & CInt(RPM(RPMNow).args(1)) & " (silver) of " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                     End If
                 Else
-                    strt = "Remove wax cutout part from " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
+                    strInstructionsText = "Remove wax cutout part from " & arrFixtureNameMap(RPM(RPMNow).args(0)) & ".  Click Confirm to continue."
                 End If
                 If RPM(RPMNow).args(0) = EFixtureJob.DualThreeSidedV Then
                     If CInt(RPM(RPMNow).args(1)) = 0 Then
@@ -683,7 +683,7 @@ NoFile:
                 'Show the buttons
                 SetButtons(EButtonType.ButtonConfirm, False)
             Case EInstructionScreen.CalibrateHub
-                strt = "The mill will now move to the hub reading position for hub calibration."
+                strInstructionsText = "The mill will now move to the hub reading position for hub calibration."
                 'Show the picture
                 If jobs(intCurrentJob).bolSplitModel = True Then
                     SetLeftImage("Blank.bmp")
@@ -696,7 +696,7 @@ NoFile:
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.CalibrationFinished
-                strt = "Calibration steps completed.  You should now run the WaxCal Block."
+                strInstructionsText = "Calibration steps completed.  You should now run the WaxCal Block."
                 'Show the buttons
                 SetButtons(EButtonType.ButtonConfirm, True)
             Case EInstructionScreen.MovingSpindleToVCutterLoadPosition
@@ -705,22 +705,22 @@ NoFile:
                 Dim myCutter As CCutter
                 If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                     myCutter = CutterNone
-                    strt = "The vertical spindle will move to the cutter removal position so that the vertical cutter can be removed."
+                    strInstructionsText = "The vertical spindle will move to the cutter removal position so that the vertical cutter can be removed."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                     myCutter = CutterPin
-                    strt = "The vertical spindle will move to the cutter loading position so that the vertical calibration pin can be loaded.  (The pin should be out approx.  25mm.)"
+                    strInstructionsText = "The vertical spindle will move to the cutter loading position so that the vertical calibration pin can be loaded.  (The pin should be out approx.  25mm.)"
                 Else
                     myCutter = arrCutterV(intCurrentJob)
-                    strt = "The vertical spindle will move to the cutter loading position so that a " & myCutter.Name & " can be loaded."
+                    strInstructionsText = "The vertical spindle will move to the cutter loading position so that a " & myCutter.Name & " can be loaded."
                 End If
                 ' A matching name offers Skip, but Move still works. When the names differ, Skip
                 ' is offered only if args(0) is negative as a number. Val gives 0 for text it
                 ' cannot read, which hides Skip.
                 If CutterV.Name = myCutter.Name Then
-                    strt = strt & " It appears the spindle may already be correctly loaded.  If so click Skip, otherwise click Move to continue."
+                    strInstructionsText = strInstructionsText & " It appears the spindle may already be correctly loaded.  If so click Skip, otherwise click Move to continue."
                     SetButtons(EButtonType.ButtonMove, True)
                 Else
-                    strt = strt & " Click Move to continue."
+                    strInstructionsText = strInstructionsText & " Click Move to continue."
                     If Val(RPM(RPMNow).args(0)) >= 0 Then
                         SetButtons(EButtonType.ButtonMove, False)
                     Else
@@ -734,19 +734,19 @@ NoFile:
                 Dim myCutter As CCutter
                 If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                     myCutter = CutterNone
-                    strt = "The horizontal spindle will move to the cutter removal position so that the horizontal cutter can be removed."
+                    strInstructionsText = "The horizontal spindle will move to the cutter removal position so that the horizontal cutter can be removed."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                     myCutter = CutterPin
-                    strt = "The horizontal spindle will move to the cutter loading position so that the horizontal calibration pin can be loaded.  (The pin should be out approx.  15mm.)"
+                    strInstructionsText = "The horizontal spindle will move to the cutter loading position so that the horizontal calibration pin can be loaded.  (The pin should be out approx.  15mm.)"
                 Else
                     myCutter = arrCutterH(intCurrentJob)
-                    strt = "The horizontal spindle will move to the cutter loading position so that a " & myCutter.Name & " can be loaded."
+                    strInstructionsText = "The horizontal spindle will move to the cutter loading position so that a " & myCutter.Name & " can be loaded."
                 End If
                 If CutterH.Name = myCutter.Name Then
-                    strt = strt & " It appears the spindle may already be correctly loaded.  If so click Skip, otherwise click Move to continue."
+                    strInstructionsText = strInstructionsText & " It appears the spindle may already be correctly loaded.  If so click Skip, otherwise click Move to continue."
                     SetButtons(EButtonType.ButtonMove, True)
                 Else
-                    strt = strt & " Click Move to continue."
+                    strInstructionsText = strInstructionsText & " Click Move to continue."
                     If Val(RPM(RPMNow).args(0)) >= 0 Then
                         SetButtons(EButtonType.ButtonMove, False)
                     Else
@@ -758,7 +758,7 @@ NoFile:
                 SetRightImage("SpindleDownH.bmp")
             Case EInstructionScreen.MovingSpindleToBothCuttersRemovePosition
                 'Show the text
-                strt = "The spindles will move to the cutter removal position so that both cutters can be removed.  Click Move to continue."
+                strInstructionsText = "The spindles will move to the cutter removal position so that both cutters can be removed.  Click Move to continue."
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, True)
                 'Show the picture
@@ -775,15 +775,15 @@ NoFile:
                         If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                             myCutter = CutterNone
                             'Show the text
-                            strt = "Remove the cutter from the vertical spindle.  Click Move once you have removed the cutter."
+                            strInstructionsText = "Remove the cutter from the vertical spindle.  Click Move once you have removed the cutter."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                             myCutter = CutterPin
                             'Show the text
-                            strt = "Load the vertical spindle with a calibration pin.  (The pin should be out approx.  25mm.) Click Move once you have loaded the pin."
+                            strInstructionsText = "Load the vertical spindle with a calibration pin.  (The pin should be out approx.  25mm.) Click Move once you have loaded the pin."
                         Else
                             myCutter = arrCutterV(intCurrentJob)
                             'Show the text
-                            strt = "Load the vertical spindle with a " & myCutter.Name & ".  Click Move once you have loaded the cutter."
+                            strInstructionsText = "Load the vertical spindle with a " & myCutter.Name & ".  Click Move once you have loaded the cutter."
                         End If
                         'Show the picture
                         SetLeftImage("Cutter" & myCutter.ImageName & ".bmp")
@@ -808,15 +808,15 @@ NoFile:
                         If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                             myCutter = CutterNone
                             'Show the text
-                            strt = "Remove the cutter from the horizontal spindle.  Click Move once you have removed the cutter."
+                            strInstructionsText = "Remove the cutter from the horizontal spindle.  Click Move once you have removed the cutter."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                             myCutter = CutterPin
                             'Show the text
-                            strt = "Load the horizontal spindle with a calibration pin.  (The pin should be out approx.  15mm.) Click Move once you have loaded the pin."
+                            strInstructionsText = "Load the horizontal spindle with a calibration pin.  (The pin should be out approx.  15mm.) Click Move once you have loaded the pin."
                         Else
                             myCutter = arrCutterH(intCurrentJob)
                             'Show the text
-                            strt = "Load the horizontal spindle with a " & myCutter.Name & ".  Click Move once you have loaded the cutter."
+                            strInstructionsText = "Load the horizontal spindle with a " & myCutter.Name & ".  Click Move once you have loaded the cutter."
                         End If
                         'Show the picture
                         SetLeftImage("Cutter" & myCutter.ImageName & ".bmp")
@@ -832,7 +832,7 @@ NoFile:
                 End If
             Case EInstructionScreen.RemoveBothCutter
                 'Show the text
-                strt = "Remove the cutters from both spindles, then click Move to continue."
+                strInstructionsText = "Remove the cutters from both spindles, then click Move to continue."
                 'Show the picture
                 SetLeftImage("VCutterNone.bmp")
                 SetRightImage("HCutterNone.bmp")
@@ -849,16 +849,16 @@ NoFile:
                 'Show the text
                 If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                     myCutter = CutterNone
-                    strt = "Position the tool sensor in the vertical measuring location.  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the vertical measuring location.  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                     myCutter = CutterPin
-                    strt = "Position the tool sensor in the vertical measuring location to measure the calibration pin.  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the vertical measuring location to measure the calibration pin.  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Current Then
                     myCutter = CutterV
-                    strt = "Position the tool sensor in the vertical measuring location to measure the " & myCutter.Name & ".  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the vertical measuring location to measure the " & myCutter.Name & ".  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
                 Else
                     myCutter = arrCutterV(intCurrentJob)
-                    strt = "Position the tool sensor in the vertical measuring location to measure the " & myCutter.Name & ".  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the vertical measuring location to measure the " & myCutter.Name & ".  Check that the tool sensor is located correctly over the location pin.  Then click Confirm to continue."
                 End If
                 'Show the picture
                 SetLeftImage("Fixture0.bmp")
@@ -874,16 +874,16 @@ NoFile:
                 'Show the text
                 If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                     myCutter = CutterNone
-                    strt = "Position the tool sensor in the A Axis tool measuring location.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the A Axis tool measuring location.  Then click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                     myCutter = CutterPin
-                    strt = "Position the tool sensor in the A Axis tool measuring location to measure the calibration pin.  Then click Confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the A Axis tool measuring location to measure the calibration pin.  Then click Confirm to continue."
                 ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Current Then
                     myCutter = CutterH
-                    strt = "Position the tool sensor in the A Axis tool measuring location to measure the " & myCutter.Name & ".  Then click confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the A Axis tool measuring location to measure the " & myCutter.Name & ".  Then click confirm to continue."
                 Else
                     myCutter = arrCutterH(intCurrentJob)
-                    strt = "Position the tool sensor in the A Axis tool measuring location to measure the " & myCutter.Name & ".  Then click confirm to continue."
+                    strInstructionsText = "Position the tool sensor in the A Axis tool measuring location to measure the " & myCutter.Name & ".  Then click confirm to continue."
                 End If
                 'Show the picture
                 SetLeftImage("Fixture0.bmp")
@@ -896,7 +896,7 @@ NoFile:
                 End If
             Case EInstructionScreen.RemoveToolSensor
                 'Show the text
-                strt = "Remove the tool sensor from the mill.  Then click Confirm."
+                strInstructionsText = "Remove the tool sensor from the mill.  Then click Confirm."
                 'Show the picture
                 SetLeftImage("Fixture0.bmp")
                 SetRightImage("SensorNone.bmp")
@@ -913,16 +913,16 @@ NoFile:
                         'Show the text
                         If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                             myCutter = CutterNone
-                            strt = "Click Move to measure the vertical spindle."
+                            strInstructionsText = "Click Move to measure the vertical spindle."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                             myCutter = CutterPin
-                            strt = "Click Move to measure the vertical calibration pin."
+                            strInstructionsText = "Click Move to measure the vertical calibration pin."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Current Then
                             myCutter = CutterV
-                            strt = "Click Move to measure the vertical tool.  " & myCutter.Name
+                            strInstructionsText = "Click Move to measure the vertical tool.  " & myCutter.Name
                         Else
                             myCutter = arrCutterV(intCurrentJob)
-                            strt = "Click Move to measure the vertical tool.  " & myCutter.Name
+                            strInstructionsText = "Click Move to measure the vertical tool.  " & myCutter.Name
                         End If
                         'Show the picture
                         SetLeftImage("Cutter" & myCutter.ImageName & ".bmp")
@@ -949,16 +949,16 @@ NoFile:
                         'Show the text
                         If RPM(RPMNow).args(0) = modCutters.ECutterType.None Then
                             myCutter = CutterNone
-                            strt = "Click Move to measure the horizontal spindle."
+                            strInstructionsText = "Click Move to measure the horizontal spindle."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Pin Then
                             myCutter = CutterPin
-                            strt = "Click Move to measure the horizontal calibration pin."
+                            strInstructionsText = "Click Move to measure the horizontal calibration pin."
                         ElseIf RPM(RPMNow).args(0) = modCutters.ECutterType.Current Then
                             myCutter = CutterH
-                            strt = "Click Move to measure the horizontal tool.  " & myCutter.Name
+                            strInstructionsText = "Click Move to measure the horizontal tool.  " & myCutter.Name
                         Else
                             myCutter = arrCutterH(intCurrentJob)
-                            strt = "Click Move to measure the horizontal tool.  " & myCutter.Name
+                            strInstructionsText = "Click Move to measure the horizontal tool.  " & myCutter.Name
                         End If
                         'Show the picture
                         SetLeftImage("Cutter" & myCutter.ImageName & ".bmp")
@@ -980,14 +980,14 @@ NoFile:
                         SetPage(EPageAction.ButtonBack)                             'Go back
                     Else
                         'Show the text
-                        strt = "The vertical cutter length set to " & Math.Round(CutterV.Length, 3) & " mm.  "
+                        strInstructionsText = "The vertical cutter length set to " & Math.Round(CutterV.Length, 3) & " mm.  "
                         ' The change is left out when it equals the whole length. For example,
                         ' Length 42.5 with LengthChange 42.5 prints only the length. Rounding to 3
                         ' decimals is for display only.
                         If CutterV.LengthChange <> CutterV.Length Then
-                            strt = strt & "(Changed by " & Math.Round(CutterV.LengthChange, 3) & " mm.)"
+                            strInstructionsText = strInstructionsText & "(Changed by " & Math.Round(CutterV.LengthChange, 3) & " mm.)"
                         End If
-                        strt = strt & " Click Confirm to continue."
+                        strInstructionsText = strInstructionsText & " Click Confirm to continue."
                         'Show the buttons
                         SetButtons(EButtonType.ButtonConfirm, False)
                     End If
@@ -1000,18 +1000,18 @@ NoFile:
                         SetPage(EPageAction.ButtonBack)                             'Go back
                     Else
                         'Show the text
-                        strt = "The horizontal cutter length set to " & Math.Round(CutterH.Length, 3) & " mm.  "
+                        strInstructionsText = "The horizontal cutter length set to " & Math.Round(CutterH.Length, 3) & " mm.  "
                         If CutterH.LengthChange <> CutterH.Length Then
-                            strt = strt & "(Changed by " & Math.Round(CutterH.LengthChange, 3) & " mm.)"
+                            strInstructionsText = strInstructionsText & "(Changed by " & Math.Round(CutterH.LengthChange, 3) & " mm.)"
                         End If
-                        strt = strt & " Click Confirm to continue."
+                        strInstructionsText = strInstructionsText & " Click Confirm to continue."
                         'Show the buttons
                         SetButtons(EButtonType.ButtonConfirm, False)
                     End If
                 End If
             Case EInstructionScreen.SeekVNoTool
                 'Show the text
-                strt = "Click Move to measure the length of the vertical spindle."
+                strInstructionsText = "Click Move to measure the length of the vertical spindle."
                 'Show the picture
                 SetLeftImage("Cutter" & CutterNone.ImageName & ".bmp")
                 SetRightImage("VSensorCutterNone.bmp")
@@ -1019,7 +1019,7 @@ NoFile:
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.SeekHNoTool
                 'Show the text
-                strt = "Click Move to measure the length of the horizontal spindle."
+                strInstructionsText = "Click Move to measure the length of the horizontal spindle."
                 'Show the picture
                 SetLeftImage("Cutter" & CutterNone.ImageName & ".bmp")
                 SetRightImage("HSensorCutterNone.bmp")
@@ -1027,52 +1027,52 @@ NoFile:
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.SeekHVPin
                 'Show the text
-                strt = "Click Move to measure the position of the vertical pin against the A Axis."
+                strInstructionsText = "Click Move to measure the position of the vertical pin against the A Axis."
                 'Show the picture
                 SetLeftImage("CalibrateVCutter0ToHSensorClose.bmp")
                 SetRightImage("CalibrateVCutter0ToHSensor.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.MovingtoHSpindleToCPin
-                strt = "Moving to align horizontal spindle.  Click Move to continue."
+                strInstructionsText = "Moving to align horizontal spindle.  Click Move to continue."
                 SetLeftImage("CalibrateHCutter0ToAxisFixture2Cutter0Close.bmp")
                 SetRightImage("CalibrateHCutter0ToAxisFixture2Cutter0.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.MovingToVSpindleToCPin
-                strt = "Moving to align vertical spindle.  Click Move to continue."
+                strInstructionsText = "Moving to align vertical spindle.  Click Move to continue."
                 SetLeftImage("CalibrateVCutter0ToAxisFixture2Cutter0Close.bmp")
                 SetRightImage("CalibrateVCutter0ToAxisFixture2Cutter0.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.SetHSpindleToCPin
-                strt = "Use jog controls to align the pins, as shown in the images.  Then check the pins by hand to ensure they are perfectly aligned.  Click Set when you have aligned the pins."
+                strInstructionsText = "Use jog controls to align the pins, as shown in the images.  Then check the pins by hand to ensure they are perfectly aligned.  Click Set when you have aligned the pins."
                 SetLeftImage("CalibrateHCutter0ToAxisFixture2Cutter0Close.bmp")
                 SetRightImage("CalibrateHCutter0ToAxisFixture2Cutter0.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonSet, True)
             Case EInstructionScreen.SetVSpindleToCPin
-                strt = "Use jog controls to align the pins so that bottom of vertical pin is halfway down the face of the horizontal pin, as shown in the images.  Then check pins by hand to ensure they are perfectly aligned.  Click Set when you have aligned the pins."
+                strInstructionsText = "Use jog controls to align the pins so that bottom of vertical pin is halfway down the face of the horizontal pin, as shown in the images.  Then check pins by hand to ensure they are perfectly aligned.  Click Set when you have aligned the pins."
                 SetLeftImage("CalibrateVCutter0ToAxisFixture2Cutter0Close.bmp")
                 SetRightImage("CalibrateVCutter0ToAxisFixture2Cutter0.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonSet, True)
             Case EInstructionScreen.AttachThreeJawChuck
-                strt = "Attach " & arrFixtureNameMap(4) & " to mill.  Click Confirm once completed."
+                strInstructionsText = "Attach " & arrFixtureNameMap(4) & " to mill.  Click Confirm once completed."
                 'Show the picture
                 SetLeftImage("Fixture2.bmp")
                 SetRightImage("AxisFixture2.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonConfirm, True)
             Case EInstructionScreen.LoadThreeJawChuckWithPin
-                strt = "Load a calibration pin into " & arrFixtureNameMap(4) & ".  (The pin should be out approx.  15mm.)  Click Confirm once completed."
+                strInstructionsText = "Load a calibration pin into " & arrFixtureNameMap(4) & ".  (The pin should be out approx.  15mm.)  Click Confirm once completed."
                 'Show the picture
                 SetLeftImage("Cutter0.bmp")
                 SetRightImage("AxisFixture2Cutter0.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonConfirm, True)
             Case EInstructionScreen.RemoveThreeJawChuck
-                strt = "Remove " & arrFixtureNameMap(3) & " from the mill.  Click Confirm to continue."
+                strInstructionsText = "Remove " & arrFixtureNameMap(3) & " from the mill.  Click Confirm to continue."
                 'Show the picture
                 SetLeftImage("Fixture2.bmp")
                 SetRightImage("Axis.bmp")
@@ -1085,22 +1085,22 @@ NoFile:
                 diaWaxCalibrationBlock.ShowDialog()
                 SetPage(EPageAction.ActionComplete)
             Case EInstructionScreen.OpenHubCal1
-                strt = "Moving to approximate alignment of the cutter and model.  Click Move to continue."
+                strInstructionsText = "Moving to approximate alignment of the cutter and model.  Click Move to continue."
                 SetButtons(EButtonType.ButtonMove, True)
             Case EInstructionScreen.OpenHubCal1a
-                strt = "Use only the X, Z, and A axis jog controls to align the tip of the vertical cutter with the pyramid on the model.  Click Set when you have aligned the vertical cutter."
+                strInstructionsText = "Use only the X, Z, and A axis jog controls to align the tip of the vertical cutter with the pyramid on the model.  Click Set when you have aligned the vertical cutter."
                 LogWrite("Hub Cal (X & A)", ELogMessageType.lmtPosition)
                 SetButtons(EButtonType.ButtonSet, True)
             Case EInstructionScreen.OpenHubCal2
-                strt = "On the model, determine which side cut mark lines up the most accurately with an edge cut mark.  Click on the corresponding location on the graphic."
+                strInstructionsText = "On the model, determine which side cut mark lines up the most accurately with an edge cut mark.  Click on the corresponding location on the graphic."
                 'Show the HubCalA screen
                 diaHubCalA.ShowDialog()
                 SetPage(EPageAction.ActionComplete)
             Case EInstructionScreen.HubToAZero
                 If strSerialCenterHub <> String.Empty Then
-                    strt = arrFixtureNameMap(6) & " number " & strSerialCenterHub & " will now rotate to the zero angle.  Click Move to continue."
+                    strInstructionsText = arrFixtureNameMap(6) & " number " & strSerialCenterHub & " will now rotate to the zero angle.  Click Move to continue."
                 Else
-                    strt = arrFixtureNameMap(6) & " will now rotate to the zero angle.  Click Move to continue."
+                    strInstructionsText = arrFixtureNameMap(6) & " will now rotate to the zero angle.  Click Move to continue."
                 End If
                 'Show the picture
                 SetLeftImage("Blank.bmp")
@@ -1110,7 +1110,7 @@ NoFile:
             Case EInstructionScreen.WaxEdgeShowV
                 Dim myCutter As CCutter = arrCutterV(intCurrentJob)
                 'Show the text
-                strt = "Show minimum wax length."
+                strInstructionsText = "Show minimum wax length."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("SetWaxEdgeOffsetVCutter" & myCutter.ImageName & "AxisFixture2Wax" & jobs(intCurrentJob).strWaxType & ".bmp")
@@ -1119,21 +1119,21 @@ NoFile:
             Case EInstructionScreen.WaxEdgeSetV
                 Dim myCutter As CCutter = arrCutterV(intCurrentJob)
                 'Show the text
-                strt = "Use jog controls to align the tip of the vertical cutter over the wax edge, as shown in the image.  Last offset was " & ManualX.ToString("0.000") & "mm.  Click Set when you have aligned the vertical cutter."
+                strInstructionsText = "Use jog controls to align the tip of the vertical cutter over the wax edge, as shown in the image.  Last offset was " & ManualX.ToString("0.000") & "mm.  Click Set when you have aligned the vertical cutter."
                 'Show the picture
                 SetLeftImage("Blank.bmp")
                 SetRightImage("SetWaxEdgeOffsetVCutter" & myCutter.ImageName & "AxisFixture2Wax" & jobs(intCurrentJob).strWaxType & ".bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonSet, False)
             Case EInstructionScreen.AttachDualThreeSided
-                strt = "Attach " & arrFixtureNameMap(7) & " to mill.  Click Confirm once completed."
+                strInstructionsText = "Attach " & arrFixtureNameMap(7) & " to mill.  Click Confirm once completed."
                 'Show the picture
                 SetLeftImage("Fixture4.bmp")
                 SetRightImage("AxisFixture4.bmp")
                 'Show the buttons
                 SetButtons(EButtonType.ButtonConfirm, True)
             Case EInstructionScreen.LevelDualThreeSided
-                strt = "Use a level to level " & arrFixtureNameMap(7) & ".  Click Set when you have leveled the fixture."
+                strInstructionsText = "Use a level to level " & arrFixtureNameMap(7) & ".  Click Set when you have leveled the fixture."
                 'Show the picture
                 SetLeftImage("Fixture4.bmp")
                 SetRightImage("AxisFixture4.bmp")
@@ -1144,7 +1144,7 @@ NoFile:
                 intCurrentJob = CInt(RPM(RPMNow).args(0))
                 SetPage(If(myAction = EPageAction.ButtonBack, EPageAction.ButtonBack, EPageAction.ActionComplete))
             ' Every EInstructionScreen value needs a case here and in PerformAction. A missing one
-            ' shows this message and leaves strt empty and the buttons unchanged.
+            ' shows this message and leaves strInstructionsText empty and the buttons unchanged.
             Case Else
                 MsgBox("Unknown screen", MsgBoxStyle.Critical, "Error")
                 LogWrite("Unknown screen", ELogMessageType.lmtError)
@@ -1392,15 +1392,15 @@ NoFile:
             Case EInstructionScreen.RemoveToolSensor
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.SeekVTool
-                ' strt is replaced and tmrText restarted before Calibrate, so the measuring text
+                ' strInstructionsText is replaced and tmrText restarted before Calibrate, so the measuring text
                 ' is current while it runs. The page advances once Calibrate returns.
-                strt = "Measuring Vertical Cutter."
+                strInstructionsText = "Measuring Vertical Cutter."
                 frmMaster.txtInstructionsText.Text = String.Empty
                 frmMaster.tmrText.Enabled = True
                 Calibrate(ESeekTask.findSeekToolV)
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.SeekHTool
-                strt = "Measuring Horizontal Cutter."
+                strInstructionsText = "Measuring Horizontal Cutter."
                 frmMaster.txtInstructionsText.Text = String.Empty
                 frmMaster.tmrText.Enabled = True
                 Calibrate(ESeekTask.findSeekToolH)
@@ -1410,19 +1410,19 @@ NoFile:
             Case EInstructionScreen.SeekHToolReport
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.SeekVNoTool
-                strt = "Measuring Vertical Spindle with No Tool."
+                strInstructionsText = "Measuring Vertical Spindle with No Tool."
                 frmMaster.txtInstructionsText.Text = String.Empty
                 frmMaster.tmrText.Enabled = True
                 Calibrate(ESeekTask.findSeekSpindleV)
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.SeekHNoTool
-                strt = "Measuring Horizontal Spindle with No Tool."
+                strInstructionsText = "Measuring Horizontal Spindle with No Tool."
                 frmMaster.txtInstructionsText.Text = String.Empty
                 frmMaster.tmrText.Enabled = True
                 Calibrate(ESeekTask.findSeekSpindleH)
                 SetPage(EPageAction.ButtonConfirm)
             Case EInstructionScreen.SeekHVPin
-                strt = "Measuring Vertical Pin to A Axis."
+                strInstructionsText = "Measuring Vertical Pin to A Axis."
                 frmMaster.txtInstructionsText.Text = String.Empty
                 frmMaster.tmrText.Enabled = True
                 Calibrate(ESeekTask.findSeekPinX)

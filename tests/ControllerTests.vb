@@ -31,7 +31,7 @@ Public Class ControllerTests
         AddHandler Mill.Flash.HomingComplete, h
         WaitFor(Function() homed AndAlso TaskNow = ETasks.Finished AndAlso Mill.Flash.IsIdle, "the home after the job", 60)
         RemoveHandler Mill.Flash.HomingComplete, h
-        If strt.StartsWith("Job is complete.") Then Raise(Mill.Form.PicAction, "OnClick")
+        If strInstructionsText.StartsWith("Job is complete.") Then Raise(Mill.Form.PicAction, "OnClick")
         WaitForPage("Load a RVOC file.")
         Assert.Equal({0.0, 0.0, 0.0}, {Mill.Flash.GetMX(), Mill.Flash.GetMY(), Mill.Flash.GetMZ()})
     End Sub
@@ -107,7 +107,7 @@ Public Class ControllerTests
                                                   d.butOK.PerformClick()
                                               End Sub)
                    f.SeekHomeToolStripMenuItem.PerformClick()
-                   Assert.Equal("Mill is seeking home position.", strt)
+                   Assert.Equal("Mill is seeking home position.", strInstructionsText)
                    WaitForPage("Load a RVOC file.", 30)
                    RemoveHandler Mill.Flash.MessageC, m
                    RemoveHandler Mill.Flash.HomingComplete, h
@@ -193,7 +193,7 @@ Public Class ControllerTests
                    Next
                    WaitForPage("The vertical cutter length set to", 30)
                    Assert.Equal(Mill.Flash.SensorZ - SpindleCalV, CutterV.Length, 3)
-                   Assert.StartsWith("The vertical cutter length set to " & Math.Round(CutterV.Length, 3) & " mm.", strt)
+                   Assert.StartsWith("The vertical cutter length set to " & Math.Round(CutterV.Length, 3) & " mm.", strInstructionsText)
                    Raise(f.PicAction, "OnClick")
                    WaitForPage("Remove the tool sensor from the mill.")
                    Raise(f.PicAction, "OnClick")
@@ -239,7 +239,7 @@ Public Class ControllerTests
                        Raise(f.PicAction, "OnClick")
                        WaitFor(Function() first > 0, "the job resumed")
                        Assert.Equal(paused + 1, first)
-                       Assert.StartsWith("Job 1 of 1 is running.", strt)
+                       Assert.StartsWith("Job 1 of 1 is running.", strInstructionsText)
                    Next
                    WaitFor(Function() ended, "the end of the job", 60)
                    RemoveHandler Mill.Flash.MessageC, m
@@ -379,7 +379,7 @@ Public Class ControllerTests
                    Raise(f.PicAction, "OnClick")
                    WaitFor(Function() Messages.Count > 1, "the door check")
                    Assert.Equal("Mill Doors: Mill doors must be closed before proceeding.", Messages(1))
-                   Assert.StartsWith("Seek Home Paused.", strt)
+                   Assert.StartsWith("Seek Home Paused.", strInstructionsText)
                    Mill.Flash.SetInput(4, 0)
                    Raise(f.PicAction, "OnClick")
                    WaitForPage("Load a RVOC file.", 30)

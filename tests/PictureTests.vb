@@ -75,7 +75,7 @@ Public Class PictureTests
                    If failure IsNot Nothing Then Throw failure
                    Assert.Equal(Green.ToArgb(), tile.ToArgb())
                    Assert.Equal(Green.ToArgb(), chosen.ToArgb())
-                   Assert.Equal("Load a RVOC file.", strt)
+                   Assert.Equal("Load a RVOC file.", strInstructionsText)
                End Sub)
     End Sub
 End Class

@@ -131,7 +131,7 @@ Friend Module UI
     End Sub
 
     Public Function PageText() As String
-        Return modMainScreen.strt
+        Return modMainScreen.strInstructionsText
     End Function
 
     Public Sub WaitForPage(ByVal text As String, Optional ByVal seconds As Double = 20)
@@ -171,7 +171,7 @@ Friend Module Mill
             AnswerStartUp()
             My.Forms.frmMaster.GoOnline()
         End If
-        WaitFor(Function() TaskNow = ETasks.Finished AndAlso bolHomed AndAlso strt IsNot Nothing AndAlso strt.StartsWith("Load a RVOC file."), "start-up", 30)
+        WaitFor(Function() TaskNow = ETasks.Finished AndAlso bolHomed AndAlso strInstructionsText IsNot Nothing AndAlso strInstructionsText.StartsWith("Load a RVOC file."), "start-up", 30)
         Answers.Clear()
     End Sub
 
