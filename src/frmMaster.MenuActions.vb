@@ -178,7 +178,7 @@ Partial Public Class frmMaster
             lblFeedRate.Text = intFeedRateNew & "%"
 
             ' The label always shows the new value, but the override is sent only when it changes.
-            ' intFeedRate starts at 0, so the first release at mp >= 0 is always sent.
+            ' intFeedRate starts at 100, so a first release at 100 % sends nothing.
             If intFeedRate <> intFeedRateNew Then
                 UpdateFeedrate(intFeedRateNew)
             End If

@@ -129,7 +129,7 @@ Partial Class frmMaster
     Private bolJogY As Boolean
     Private bolJogZ As Boolean
     Private bolJogA As Boolean
-    Private lastPos As Point4D 'Stores the last position before spindle vibration changed
+    Private lastPos As Point4D 'The last position shown, to tell which axes are moving
 
     Private intFeedRate As Integer 'For checking if feedrate momentary return
     Private intFlash As Integer
